@@ -60,7 +60,7 @@ Partial Class PharmacyStore_Indent_Preparation2
 
     End Sub
 
-    <Web.Services.WebMethod()> _
+    <Web.Services.WebMethod(EnableSession:=True)> _
     Public Shared Function CheckItemPendingOrder(ItmCode As String) As String
 
         Try
@@ -186,7 +186,7 @@ Partial Class PharmacyStore_Indent_Preparation2
         End Try
     End Function
 
-    <Web.Services.WebMethod()> _
+    <Web.Services.WebMethod(EnableSession:=True)> _
     Public Shared Function LastXDaysDetaisl(ItmCode As String, ItemName As String, days As String, RateRound As String, QtyRound As String) As String
         Try
 

@@ -71,8 +71,8 @@ Namespace Cylaza.Mediware.CAS.Core
                 End If
                 For Each detail As IndentpreparationDetailDTO In indent.LisDetial
                     Dim values() As Object = {slno, Val(detail.ITN_SLNO), detail.IT_CODE, detail.INN_QTY, Db.NullIfBlank(detail.IND_DATE), Db.NullIfBlank(detail.SU_CODE),
-                        detail.INN_ORDQTY, Db.NullIfBlank(detail.INC_DOCODE), detail.INN_SALEQTY, detail.INN_FREE, detail.INN_PHQOH, detail.INN_STQOH,
-                        detail.INN_RATE, detail.INN_ORIGINALMRP, detail.DISPER}
+                        detail.INN_ORDQTY, Db.NullIfBlank(detail.INC_DOCODE), detail.INN_SALEQTY, detail.INN_FREE, CDec(Val(detail.INN_PHQOH)), CDec(Val(detail.INN_STQOH)),
+                        CDec(Val(detail.INN_RATE)), detail.INN_ORIGINALMRP, CDec(Val(detail.DISPER))}
                     values(1) = CInt(values(1))
                     If detail.Removed = "1" Then
                         If detail.Saved = "1" Then Db.Execute(conn, tx, "DELETE FROM indentdetail WHERE inc_slno = @p0 AND itn_slno = @p1", values)

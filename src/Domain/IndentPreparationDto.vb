@@ -21,7 +21,7 @@ Namespace Cylaza.Mediware.CAS.Domain
         Public Property LisDetial As New List(Of IndentpreparationDetailDTO)
     End Class
 
-    ''' <summary>One item row of an indent.</summary>
+    ''' <summary>One item row of an indent; the stocks, rate and discount come as the row's text.</summary>
     Public Class IndentpreparationDetailDTO
         Public Property IT_CODE As String
         Public Property IT_NAME As String
@@ -32,11 +32,11 @@ Namespace Cylaza.Mediware.CAS.Domain
         Public Property INC_DOCODE As String
         Public Property INN_SALEQTY As Decimal
         Public Property INN_FREE As Decimal
-        Public Property INN_PHQOH As Decimal
-        Public Property INN_STQOH As Decimal
-        Public Property INN_RATE As Decimal
+        Public Property INN_PHQOH As String
+        Public Property INN_STQOH As String
+        Public Property INN_RATE As String
         Public Property INN_ORIGINALMRP As Decimal
-        Public Property DISPER As Decimal
+        Public Property DISPER As String
         Public Property ITN_SLNO As String
         Public Property Saved As String
         Public Property Removed As String
