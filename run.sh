@@ -66,7 +66,7 @@ EOF
     echo $! > "$run/fastcgi.pid"
     nginx -c "$run/nginx.conf"
     for _ in $(seq 60); do
-        curl -s -o /dev/null "http://127.0.0.1:$port/Login.aspx" && break
+        curl -sf -o /dev/null "http://127.0.0.1:$port/Login.aspx" && break
         sleep 1
     done
     echo "Indent Preparation: http://127.0.0.1:$port/PharmacyStore/IndentPreparation2.aspx (sign in as U1, store ST1, hospital H1)"

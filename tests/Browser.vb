@@ -86,9 +86,9 @@ Friend Class Browser
         Return Regex.Matches(Page, "name=""(" & repeater & "\$ctl\d+\$" & id & ")""").Cast(Of Match).Select(Function(m) m.Groups(1).Value).ToList()
     End Function
 
-    ''' <summary>The values of the inputs whose id ends with _id (or is id), in page order.</summary>
+    ''' <summary>The values of the inputs whose name ends with $id (or is id), in page order.</summary>
     Friend Function Values(id As String) As List(Of String)
-        Return Regex.Matches(Page, "<input[^>]*\sid=""(?:[^""]*_)?" & id & """[^>]*>").Cast(Of Match).Select(Function(m) If(Attr(m.Value, "value"), "")).ToList()
+        Return Regex.Matches(Page, "<input[^>]*\sname=""(?:[^""]*\$)?" & id & """[^>]*>").Cast(Of Match).Select(Function(m) If(Attr(m.Value, "value"), "")).ToList()
     End Function
 
     ''' <summary>The messages the response's scripts show.</summary>
