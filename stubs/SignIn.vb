@@ -31,7 +31,7 @@ Public Class SignIn
             message = "<p style='color: red;'>Unknown user, store or hospital.</p>"
         End If
         context.Response.ContentType = "text/html"
-        context.Response.Write("<!DOCTYPE html><html><head><title>Sign in</title></head><body><h3>Sign in</h3>" & message &
+        context.Response.Write("<!DOCTYPE html><html><head><title>Sign in</title><link rel='icon' href='data:,' /></head><body><h3>Sign in</h3>" & message &
             "<form method='post' action='?ReturnUrl=" & HttpUtility.UrlEncode(returnUrl) & "'>" &
             "<p>User <input name='user' id='user' /></p><p>Store <input name='store' id='store' /></p>" &
             "<p>Hospital <input name='hospital' id='hospital' /></p><p><input type='submit' id='signin' value='Sign in' /></p></form></body></html>")
