@@ -27,7 +27,9 @@ database() {
         su postgres -c "psql -q -c \"CREATE ROLE indent LOGIN PASSWORD 'indent'\""
     su postgres -c "psql -q -tc \"SELECT 1 FROM pg_database WHERE datname = 'indent'\"" | grep -q 1 ||
         su postgres -c "psql -q -c 'CREATE DATABASE indent OWNER indent'"
-    cat "$top/src/schema.sql" "$top/stubs/data.sql" | psql -q -h 127.0.0.1 -U indent -d indent -v ON_ERROR_STOP=1 >/dev/null
+    # The schema and the stand-in data are loaded once; later starts keep what was saved.
+    psql -q -h 127.0.0.1 -U indent -d indent -tc "SELECT to_regclass('indentmast')" | grep -q indentmast ||
+        cat "$top/src/schema.sql" "$top/stubs/data.sql" | psql -q -h 127.0.0.1 -U indent -d indent -v ON_ERROR_STOP=1 >/dev/null
 }
 
 stop() {
