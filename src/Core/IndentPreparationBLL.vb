@@ -70,10 +70,9 @@ Namespace Cylaza.Mediware.CAS.Core
                     inNo = CStr(updated.Rows(0)("IN_NO"))
                 End If
                 For Each detail As IndentpreparationDetailDTO In indent.LisDetial
-                    Dim values() As Object = {slno, Val(detail.ITN_SLNO), detail.IT_CODE, detail.INN_QTY, Db.NullIfBlank(detail.IND_DATE), Db.NullIfBlank(detail.SU_CODE),
+                    Dim values() As Object = {slno, CInt(Val(detail.ITN_SLNO)), detail.IT_CODE, detail.INN_QTY, Db.NullIfBlank(detail.IND_DATE), Db.NullIfBlank(detail.SU_CODE),
                         detail.INN_ORDQTY, Db.NullIfBlank(detail.INC_DOCODE), detail.INN_SALEQTY, detail.INN_FREE, CDec(Val(detail.INN_PHQOH)), CDec(Val(detail.INN_STQOH)),
                         CDec(Val(detail.INN_RATE)), detail.INN_ORIGINALMRP, CDec(Val(detail.DISPER))}
-                    values(1) = CInt(values(1))
                     If detail.Removed = "1" Then
                         If detail.Saved = "1" Then Db.Execute(conn, tx, "DELETE FROM indentdetail WHERE inc_slno = @p0 AND itn_slno = @p1", values)
                     ElseIf detail.Saved = "1" Then
@@ -113,17 +112,18 @@ Namespace Cylaza.Mediware.CAS.Core
 
         ''' <summary>
         ''' The Based-on-Sales indent: the period's sales of the store's outlets over its days give a daily need; times the
-        ''' order-for days, less the stock of the store and its outlets, rounded up to whole strips, is the quantity.
+        ''' order-for days, less the stock of the store and its outlets, rounded up to whole strips (a strip of 0 counts as 1), is the quantity.
         ''' </summary>
         Public Function GetStockInHospital(medicineType As String, store As String, orderForDays As String, salesFrom As Date, salesTo As Date,
                                            days As Integer, maxItems As Long, excludeItems As String) As DataTable
             Const need As String = "(COALESCE(sl.qty, 0) / GREATEST(@p5, 1) * @p2 - COALESCE(k.store_stk, 0) - COALESCE(k.loc_stock, 0))"
+            Const strip As String = "(CASE WHEN i.itn_strip > 0 THEN i.itn_strip ELSE 1 END)"
             Return Db.Query("WITH sl AS (SELECT a.it_code, SUM(a.san_qty) AS qty FROM sale a JOIN outlet o ON o.ou_code = a.ou_code " &
                 "WHERE o.st_code = @p1 AND a.sa_date BETWEEN @p3 AND @p4 GROUP BY a.it_code), " &
                 "k AS (SELECT t.it_code, SUM(CASE WHEN t.st_code = @p1 THEN t.itn_qoh ELSE 0 END) AS store_stk, " &
                 "SUM(CASE WHEN o.st_code = @p1 THEN t.itn_qoh ELSE 0 END) AS loc_stock FROM stock t LEFT JOIN outlet o ON o.ou_code = t.ou_code GROUP BY t.it_code), " &
                 "lp AS (SELECT DISTINCT ON (p.it_code) p.it_code, p.su_code, p.itn_rate FROM purchase p ORDER BY p.it_code, p.pu_date DESC, p.pu_docno DESC) " &
-                "SELECT " & String.Format(DetailColumns, "lp.su_code", "CASE WHEN " & need & " > 0 THEN CEIL(" & need & " / i.itn_strip) * i.itn_strip ELSE 0 END",
+                "SELECT " & String.Format(DetailColumns, "lp.su_code", "CASE WHEN " & need & " > 0 THEN CEIL(" & need & " / " & strip & ") * " & strip & " ELSE 0 END",
                     "COALESCE(k.store_stk, 0)", "COALESCE(k.loc_stock, 0)", "CAST(NULL AS date)", "0", "ROW_NUMBER() OVER (ORDER BY i.itc_name)",
                     "CAST(NULL AS varchar)", "0", "COALESCE(lp.itn_rate, 0)", "COALESCE(sl.qty, 0)", "0", "i.itn_originalmrp", "CAST(NULL AS varchar)") &
                 " FROM item i LEFT JOIN sl ON sl.it_code = i.it_code LEFT JOIN k ON k.it_code = i.it_code " &
