@@ -13,6 +13,11 @@ Public Class PageTests
                      browser.Footer("TxtQty"), qty, browser.Footer("txtSupplierhidden"), "SU1", browser.Footer("imgAdd") & ".", "")
     End Sub
 
+    Private Sub AddTwoItems()
+        AddItem("IT001", "Paracetamol 500mg", "50")
+        AddItem("IT004", "Cough Syrup 100ml", "5")
+    End Sub
+
     Private Function Saved() As DataTable
         Return TestDb.Query("SELECT m.in_no, m.inc_type, m.ou_code, m.inc_cancel, d.it_code, d.inn_qty FROM indentmast m JOIN indentdetail d ON d.inc_slno = m.inc_slno ORDER BY d.itn_slno")
     End Function
@@ -37,8 +42,7 @@ Public Class PageTests
 
     <Fact>
     Public Sub AddRowAddsItemsAndRefusesBlankOrDuplicate()
-        AddItem("IT001", "Paracetamol 500mg", "50")
-        AddItem("IT004", "Cough Syrup 100ml", "5")
+        AddTwoItems()
         Assert.Equal({"Paracetamol 500mg", "Cough Syrup 100ml"}, browser.Values("TxtItembind"))
         Assert.Equal({"1", "2"}, browser.Values("txtSlno"))
         AddItem("IT001", "Paracetamol 500mg", "7")
@@ -50,8 +54,7 @@ Public Class PageTests
 
     <Fact>
     Public Sub EditRowLoadsTheFooterAndAddRowWritesItBack()
-        AddItem("IT001", "Paracetamol 500mg", "50")
-        AddItem("IT004", "Cough Syrup 100ml", "5")
+        AddTwoItems()
         browser.Post(browser.Names("RptAddItems", "ImageButton1")(1) & ".", "")
         Assert.Equal("Cough Syrup 100ml", browser.Values("TxtItem").Last())
         browser.Post(browser.Footer("TxtQty"), "8", browser.Footer("imgAdd") & ".", "")
@@ -60,8 +63,7 @@ Public Class PageTests
 
     <Fact>
     Public Sub DeleteRowHidesTheRowAndSaveLeavesItOut()
-        AddItem("IT001", "Paracetamol 500mg", "50")
-        AddItem("IT004", "Cough Syrup 100ml", "5")
+        AddTwoItems()
         browser.Post(browser.Names("RptAddItems", "imgDelete")(0) & ".", "")
         Assert.Equal({"Cough Syrup 100ml"}, browser.Values("TxtItembind"))
         browser.Post("btSave", " Save[Alt+S] ")
