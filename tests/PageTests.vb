@@ -3,6 +3,11 @@ Public Class PageTests
 
     Private ReadOnly browser As Browser
 
+    ''' <summary>A day as the page shows it: dd/MM/yyyy.</summary>
+    Private Shared Function Shown(day As Date) As String
+        Return day.ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture)
+    End Function
+
     Public Sub New()
         TestDb.Reset()
         browser = Browser.SignedIn()
@@ -35,7 +40,7 @@ Public Class PageTests
     <Fact>
     Public Sub OpeningShowsNextNumberTodayMedicineTypesAndPurchaseDays()
         Assert.Equal("1", browser.Values("indentnumber").Single())
-        Assert.Equal(Date.Today.ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture), browser.Values("Datelbl").Single())
+        Assert.Equal(Shown(Date.Today), browser.Values("Datelbl").Single())
         Assert.Contains("<option value=""TAB"">Tablets</option>", browser.Page)
         Assert.Contains("id=""SpnPurchaseDays"">90</span>", browser.Page)
     End Sub
@@ -98,8 +103,8 @@ Public Class PageTests
     <Fact>
     Public Sub LoadBasedOnSalesFillsTheNeededItemsAndSavesThem()
         browser.Post("__EVENTTARGET", "IndentTypeDdl", "IndentTypeDdl", "H")
-        Dim today As String = Date.Today.ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture)
-        browser.Post("__EVENTTARGET", "BtnloadStockInOutLetOrStore", "hidorderprepqty", "30", "txtslsfrom", Date.Today.AddDays(-30).ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture),
+        Dim today As String = Shown(Date.Today)
+        browser.Post("__EVENTTARGET", "BtnloadStockInOutLetOrStore", "hidorderprepqty", "30", "txtslsfrom", Shown(Date.Today.AddDays(-30)),
                      "txtslsfto", today, "hidMedType", "TAB", "hdnExcludeItems", "N", "MaxItems", "1")
         Assert.Equal({"Paracetamol 500mg"}, browser.Values("TxtItembind"))
         Assert.Equal({"250"}, browser.Values("TxtQtybind").Select(Function(q) CDec(q).ToString("0")))
@@ -132,7 +137,7 @@ Public Class PageTests
     <Fact>
     Public Sub ViewShowsTheListWithTodayAsItsPeriod()
         browser.Post("btnView", " View [Alt+V]")
-        Dim today As String = Date.Today.ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture)
+        Dim today As String = Shown(Date.Today)
         Assert.Equal({today, today}, {browser.Values("txtDate").First(), browser.Values("txttoDate").Single()})
         Assert.Contains("id=""DivView""", browser.Page)
         Assert.DoesNotContain("id=""DivEntry""", browser.Page)

@@ -22,63 +22,30 @@ Namespace ASP
             Return __ctrl
         End Function
 
+        ''' <summary>A hidden input of the footer's last cell (hidFootItemSlno, HidSaved, hidRemoved).</summary>
         <DebuggerNonUserCode()>
-        Private Function __BuildControl__control116() As HtmlInputHidden
+        Private Function __BuildFooterHidden(id As String) As HtmlInputHidden
             Dim __ctrl As HtmlInputHidden
             __ctrl = New HtmlInputHidden()
             __ctrl.TemplateControl = Me
             CType(__ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
-            __ctrl.ID = "hidFootItemSlno"
+            __ctrl.ID = id
             Return __ctrl
         End Function
 
+        ''' <summary>An image button of the footer's last cells (imgAdd, ImageButton4).</summary>
         <DebuggerNonUserCode()>
-        Private Function __BuildControl__control117() As ImageButton
+        Private Function __BuildFooterButton(id As String, imageUrl As String, commandName As String, toolTip As String) As ImageButton
             Dim __ctrl As ImageButton
             __ctrl = New ImageButton()
             __ctrl.TemplateControl = Me
             __ctrl.ApplyStyleSheetSkin(Me)
-            __ctrl.ID = "imgAdd"
-            __ctrl.ImageUrl = "../Img/OK.png"
+            __ctrl.ID = id
+            __ctrl.ImageUrl = imageUrl
             CType(__ctrl, IAttributeAccessor).SetAttribute("Style", "padding: 1px")
-            __ctrl.CommandName = "AddRow"
+            __ctrl.CommandName = commandName
             __ctrl.CssClass = "NewButton"
-            __ctrl.ToolTip = "Add Item"
-            Return __ctrl
-        End Function
-
-        <DebuggerNonUserCode()>
-        Private Function __BuildControl__control118() As HtmlInputHidden
-            Dim __ctrl As HtmlInputHidden
-            __ctrl = New HtmlInputHidden()
-            __ctrl.TemplateControl = Me
-            CType(__ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
-            __ctrl.ID = "HidSaved"
-            Return __ctrl
-        End Function
-
-        <DebuggerNonUserCode()>
-        Private Function __BuildControl__control119() As HtmlInputHidden
-            Dim __ctrl As HtmlInputHidden
-            __ctrl = New HtmlInputHidden()
-            __ctrl.TemplateControl = Me
-            CType(__ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
-            __ctrl.ID = "hidRemoved"
-            Return __ctrl
-        End Function
-
-        <DebuggerNonUserCode()>
-        Private Function __BuildControl__control120() As ImageButton
-            Dim __ctrl As ImageButton
-            __ctrl = New ImageButton()
-            __ctrl.TemplateControl = Me
-            __ctrl.ApplyStyleSheetSkin(Me)
-            __ctrl.ID = "ImageButton4"
-            __ctrl.ImageUrl = "../Img/Clear.png"
-            CType(__ctrl, IAttributeAccessor).SetAttribute("Style", "padding: 1px")
-            __ctrl.CommandName = "ClearTxt"
-            __ctrl.CssClass = "NewButton"
-            __ctrl.ToolTip = "Clear"
+            __ctrl.ToolTip = toolTip
             Return __ctrl
         End Function
 
@@ -97,15 +64,15 @@ Namespace ASP
                 __parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                            "))
             Next
             __parser.AddParsedSubObject(New LiteralControl("<td class='' style=""text-align: center;"">" & vbCrLf & "                                                "))
-            __parser.AddParsedSubObject(Me.__BuildControl__control116())
+            __parser.AddParsedSubObject(Me.__BuildFooterHidden("hidFootItemSlno"))
             __parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                                "))
-            __parser.AddParsedSubObject(Me.__BuildControl__control117())
+            __parser.AddParsedSubObject(Me.__BuildFooterButton("imgAdd", "../Img/OK.png", "AddRow", "Add Item"))
             __parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                                "))
-            __parser.AddParsedSubObject(Me.__BuildControl__control118())
+            __parser.AddParsedSubObject(Me.__BuildFooterHidden("HidSaved"))
             __parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                                "))
-            __parser.AddParsedSubObject(Me.__BuildControl__control119())
+            __parser.AddParsedSubObject(Me.__BuildFooterHidden("hidRemoved"))
             __parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                            </td>" & vbCrLf & "                                            <td class='' style=""text-align: center;"">" & vbCrLf & "                                                "))
-            __parser.AddParsedSubObject(Me.__BuildControl__control120())
+            __parser.AddParsedSubObject(Me.__BuildFooterButton("ImageButton4", "../Img/Clear.png", "ClearTxt", "Clear"))
             __parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                            </td>" & vbCrLf & "                                        </tr>" & vbCrLf & "                                        </tbody> </table>" & vbCrLf & "                                    "))
         End Sub
 
@@ -217,40 +184,6 @@ Namespace ASP
         End Function
 
         <DebuggerNonUserCode()>
-        Private Function __BuildControl__control122() As ListItem
-            Dim __ctrl As ListItem
-            __ctrl = New ListItem()
-            __ctrl.Text = "Select"
-            Return __ctrl
-        End Function
-
-        <DebuggerNonUserCode()>
-        Private Function __BuildControl__control123() As ListItem
-            Dim __ctrl As ListItem
-            __ctrl = New ListItem()
-            __ctrl.Selected = True
-            __ctrl.Value = "S"
-            __ctrl.Text = "Specific"
-            Return __ctrl
-        End Function
-
-        <DebuggerNonUserCode()>
-        Private Function __BuildControl__control124() As ListItem
-            Dim __ctrl As ListItem
-            __ctrl = New ListItem()
-            __ctrl.Value = "H"
-            __ctrl.Text = "Based on Sales"
-            Return __ctrl
-        End Function
-
-        <DebuggerNonUserCode()>
-        Private Sub __BuildControl__control121(ByVal __ctrl As ListItemCollection)
-            __ctrl.Add(Me.__BuildControl__control122())
-            __ctrl.Add(Me.__BuildControl__control123())
-            __ctrl.Add(Me.__BuildControl__control124())
-        End Sub
-
-        <DebuggerNonUserCode()>
         Private Function __BuildControlCmbType() As DropDownList
             Dim __ctrl As DropDownList
             __ctrl = New DropDownList()
@@ -261,7 +194,8 @@ Namespace ASP
             __ctrl.ID = "CmbType"
             __ctrl.CssClass = "Mandatory"
             CType(__ctrl, IAttributeAccessor).SetAttribute("Style", "width: 200px;")
-            Me.__BuildControl__control121(__ctrl.Items)
+            ' The same three items as IndentTypeDdl: Select, Specific (selected) and Based on Sales.
+            Me.__BuildControl__control14(__ctrl.Items)
             Return __ctrl
         End Function
 
