@@ -1041,6 +1041,7 @@ Partial Class PharmacyStore_Indent_Preparation2
 
                 RptAddItems.DataSource = dv
                 RptAddItems.DataBind()
+                CType(RptAddItems.Controls(RptAddItems.Controls.Count - 1).Controls(0).FindControl("txtDate"), HtmlInputText).Value = New GenFunction().GetDateString(DateTime.Now.Date, "dd/MM/yyyy")
 
                 If dtItemWiseDetl.Rows.Count <= 0 Then
                     IndentTypeDdl.SelectedIndex = 0

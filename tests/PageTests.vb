@@ -108,9 +108,11 @@ Public Class PageTests
                      "txtslsfto", today, "hidMedType", "TAB", "hdnExcludeItems", "N", "MaxItems", "1")
         Assert.Equal({"Paracetamol 500mg"}, browser.Values("TxtItembind"))
         Assert.Equal({"250"}, browser.Values("TxtQtybind").Select(Function(q) CDec(q).ToString("0")))
+        AddItem("IT004", "Cough Syrup 100ml", "40")
+        Assert.Equal({"Paracetamol 500mg", "Cough Syrup 100ml"}, browser.Values("TxtItembind"))
         browser.Post("btSave", " Save[Alt+S] ")
         Assert.Equal({"Indent Prepared..."}, browser.Messages())
-        Assert.Equal({"H", "IT001"}, {Saved().Rows(0)("inc_type"), Saved().Rows(0)("it_code")})
+        Assert.Equal({"H", "IT001", "IT004"}, {Saved().Rows(0)("inc_type"), Saved().Rows(0)("it_code"), Saved().Rows(1)("it_code")})
     End Sub
 
     <Fact>
