@@ -1,6 +1,6 @@
 -- Tables of the Indent Preparation page (PostgreSQL). Loaded by the start and by the tests.
 DROP TABLE IF EXISTS indentdetail, indentmast, offer, sale, issue, purchaseorder, purchase, stock,
-    item, medtype, supplier, outlet, store, users, finyear, invsettings, hospital CASCADE;
+    item, medtype, doctor, supplier, outlet, store, users, finyear, invsettings, hospital CASCADE;
 
 CREATE TABLE hospital (ho_code varchar(10) PRIMARY KEY, hoc_name varchar(100) NOT NULL);
 CREATE TABLE invsettings (hon_decimal int NOT NULL, hon_inventorydecimal int);
@@ -14,6 +14,7 @@ CREATE TABLE outlet (
     ou_code varchar(10) PRIMARY KEY, ouc_desc varchar(100) NOT NULL,
     st_code varchar(10) NOT NULL REFERENCES store);
 CREATE TABLE supplier (su_code varchar(10) PRIMARY KEY, suc_name varchar(100) NOT NULL);
+CREATE TABLE doctor (do_code varchar(10) PRIMARY KEY, doc_name varchar(100) NOT NULL);
 CREATE TABLE medtype (mt_code varchar(10) PRIMARY KEY, mtc_desc varchar(100) NOT NULL);
 CREATE TABLE item (
     it_code varchar(10) PRIMARY KEY, itc_name varchar(100) NOT NULL, itc_unit varchar(20),

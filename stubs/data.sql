@@ -1,5 +1,5 @@
 -- Stand-in data for what the hospital program's other modules write: a hospital and its settings, a store
--- and its parameters, outlets, a user, items of two medicine types with suppliers, stock, purchases, issues,
+-- and its parameters, outlets, a user, doctors, items of two medicine types with suppliers, stock, purchases, issues,
 -- sales, an offer and a purchase order still pending. Dates are relative to today.
 INSERT INTO hospital VALUES ('H1', 'City Hospital');
 INSERT INTO invsettings VALUES (2, 3);
@@ -8,6 +8,7 @@ INSERT INTO users VALUES ('U1', 'Store Keeper');
 INSERT INTO store VALUES ('ST1', 'Main Pharmacy Store', 'H1', 90, 'N');
 INSERT INTO outlet VALUES ('OU1', 'OP Pharmacy', 'ST1'), ('OU2', 'IP Pharmacy', 'ST1');
 INSERT INTO supplier VALUES ('SU1', 'Medline Distributors'), ('SU2', 'Apex Pharma Supplies');
+INSERT INTO doctor VALUES ('DR1', 'Dr. Anita Rao'), ('DR2', 'Dr. Vikram Menon'), ('DR3', 'Dr. Sarah Thomas');
 INSERT INTO medtype VALUES ('TAB', 'Tablets'), ('SYR', 'Syrups');
 INSERT INTO item VALUES
     ('IT001', 'Paracetamol 500mg', 'Strip', 10, 'TAB', 'Paracetamol', 'Acme Labs', 25),

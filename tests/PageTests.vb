@@ -13,9 +13,11 @@ Public Class PageTests
         browser = Browser.SignedIn()
     End Sub
 
-    Private Sub AddItem(code As String, name As String, qty As String)
-        browser.Post("txtOutlet", "OP Pharmacy", "txtoutlethidden", "OU1", browser.Footer("TxtItem"), name, browser.Footer("TxtItemhidden"), code,
-                     browser.Footer("TxtQty"), qty, browser.Footer("txtSupplierhidden"), "SU1", browser.Footer("imgAdd") & ".", "")
+    ''' <summary>Adds an item through the footer; more gives further footer ids and their values.</summary>
+    Private Sub AddItem(code As String, name As String, qty As String, ParamArray more() As String)
+        browser.Post({"txtOutlet", "OP Pharmacy", "txtoutlethidden", "OU1", browser.Footer("TxtItem"), name, browser.Footer("TxtItemhidden"), code,
+                     browser.Footer("TxtQty"), qty, browser.Footer("txtSupplierhidden"), "SU1"}.Concat(more.Select(Function(m, i) If(i Mod 2 = 0, browser.Footer(m), m))) _
+                     .Concat({browser.Footer("imgAdd") & ".", ""}).ToArray())
     End Sub
 
     Private Sub AddTwoItems()
@@ -163,6 +165,22 @@ Public Class PageTests
         Assert.Equal({"Paracetamol 500mg"}, browser.Values("TxtItembind"))
         Assert.Equal({"1", "1", "OP Pharmacy"}, {browser.Values("hidInSlno").Single(), browser.Values("indentnumber").Single(), browser.Values("txtOutlet").Single()})
         Assert.Contains("id=""BtnDelete""", browser.Page)
+    End Sub
+
+    <Fact>
+    Public Sub SupplierAndDoctorChosenBySearchAreSavedAndShownWhenOpened()
+        Dim found = Function(kind As String, part As String) CType(CType(New Web.Script.Serialization.JavaScriptSerializer().DeserializeObject(
+            browser.Send(browser.Request(Net.Http.HttpMethod.Get, "/Lookup.ashx?kind=" & kind & "&q=" & part))), Object())(0), Dictionary(Of String, Object))
+        Dim supplier As Dictionary(Of String, Object) = found("supplier", "Apex"), doctor As Dictionary(Of String, Object) = found("doctor", "Rao")
+        browser.Open()
+        AddItem("IT001", "Paracetamol 500mg", "50", "txtSupplier", CStr(supplier("name")), "txtSupplierhidden", CStr(supplier("code")),
+                "txtdocname", CStr(doctor("name")), "hiddocode", CStr(doctor("code")))
+        browser.Post("btSave", " Save[Alt+S] ")
+        Assert.Equal({"SU2", "DR1"}, TestDb.Query("SELECT su_code, inc_docode FROM indentdetail").Rows(0).ItemArray)
+        browser.Post("btnView", " View [Alt+V]")
+        browser.Post("__EVENTTARGET", "btnSearch")
+        browser.Post(browser.Names("RptView", "ImageButton1").Single() & ".", "")
+        Assert.Equal({"Apex Pharma Supplies", "Dr. Anita Rao"}, {browser.Values("txtSupplierbind").Single(), browser.Values("txtdocnamebind").Single()})
     End Sub
 
     <Fact>

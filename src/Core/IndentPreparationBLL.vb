@@ -9,7 +9,7 @@ Namespace Cylaza.Mediware.CAS.Core
         Private Const DetailColumns As String =
             "i.itc_name AS item, i.it_code AS itemcode, {0} AS supcode, s.suc_name AS supplier, {1} AS quantity, " &
             "{2} AS store_stk, {3} AS loc_stock, {4} AS ""Date"", i.itc_unit AS unit, '{5}' AS saved, '0' AS removed, " &
-            "{6} AS itn_slno, i.itn_strip, i.cmc_desc, i.mfc_desc, '' AS doc_name, {7} AS do_code, {8} AS free_qty, " &
+            "{6} AS itn_slno, i.itn_strip, i.cmc_desc, i.mfc_desc, {14} AS doc_name, {7} AS do_code, {8} AS free_qty, " &
             "{9} AS itn_prate, {10} AS saleqty, {11} AS disper, {12} AS itn_originalmrp, {13} AS qu_no"
 
         Public Function GetStoreParameters(store As String) As DataTable
@@ -105,8 +105,9 @@ Namespace Cylaza.Mediware.CAS.Core
 
         Public Function GetIndentPreparationDetails(slno As String) As DataTable
             Return Db.Query("SELECT " & String.Format(DetailColumns, "d.su_code", "d.inn_qty", "d.inn_stqoh", "d.inn_phqoh", "d.ind_date", "1",
-                "d.itn_slno", "d.inc_docode", "d.inn_free", "d.inn_rate", "d.inn_saleqty", "d.disper", "d.inn_originalmrp", "d.qu_no") &
+                "d.itn_slno", "d.inc_docode", "d.inn_free", "d.inn_rate", "d.inn_saleqty", "d.disper", "d.inn_originalmrp", "d.qu_no", "dr.doc_name") &
                 " FROM indentdetail d JOIN item i ON i.it_code = d.it_code LEFT JOIN supplier s ON s.su_code = d.su_code " &
+                "LEFT JOIN doctor dr ON dr.do_code = d.inc_docode " &
                 "WHERE d.inc_slno = @p0 ORDER BY d.itn_slno", CInt(slno))
         End Function
 
@@ -125,7 +126,7 @@ Namespace Cylaza.Mediware.CAS.Core
                 "lp AS (SELECT DISTINCT ON (p.it_code) p.it_code, p.su_code, p.itn_rate FROM purchase p ORDER BY p.it_code, p.pu_date DESC, p.pu_docno DESC) " &
                 "SELECT " & String.Format(DetailColumns, "lp.su_code", "CASE WHEN " & need & " > 0 THEN CEIL(" & need & " / " & strip & ") * " & strip & " ELSE 0 END",
                     "COALESCE(k.store_stk, 0)", "COALESCE(k.loc_stock, 0)", "CAST(NULL AS date)", "0", "ROW_NUMBER() OVER (ORDER BY i.itc_name)",
-                    "CAST(NULL AS varchar)", "0", "COALESCE(lp.itn_rate, 0)", "COALESCE(sl.qty, 0)", "0", "i.itn_originalmrp", "CAST(NULL AS varchar)") &
+                    "CAST(NULL AS varchar)", "0", "COALESCE(lp.itn_rate, 0)", "COALESCE(sl.qty, 0)", "0", "i.itn_originalmrp", "CAST(NULL AS varchar)", "''") &
                 " FROM item i LEFT JOIN sl ON sl.it_code = i.it_code LEFT JOIN k ON k.it_code = i.it_code " &
                 "LEFT JOIN lp ON lp.it_code = i.it_code LEFT JOIN supplier s ON s.su_code = lp.su_code " &
                 "WHERE (@p0 = 'Both' OR i.mt_code = @p0) AND NOT (@p7 = 'Y' AND EXISTS (SELECT 1 FROM indentdetail d " &
