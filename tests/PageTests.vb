@@ -131,8 +131,9 @@ Public Class PageTests
         Assert.Empty(browser.Values("TxtItembind"))
     End Sub
 
-    Private Sub SaveOneAndSearch()
-        AddItem("IT001", "Paracetamol 500mg", "50")
+    ''' <summary>Saves an indent of Paracetamol (more as in AddItem) and lists it.</summary>
+    Private Sub SaveOneAndSearch(ParamArray more() As String)
+        AddItem("IT001", "Paracetamol 500mg", "50", more)
         browser.Post("btSave", " Save[Alt+S] ")
         browser.Post("btnView", " View [Alt+V]")
         browser.Post("__EVENTTARGET", "btnSearch")
@@ -173,12 +174,9 @@ Public Class PageTests
             browser.Send(browser.Request(Net.Http.HttpMethod.Get, "/Lookup.ashx?kind=" & kind & "&q=" & part))), Object())(0), Dictionary(Of String, Object))
         Dim supplier As Dictionary(Of String, Object) = found("supplier", "Apex"), doctor As Dictionary(Of String, Object) = found("doctor", "Rao")
         browser.Open()
-        AddItem("IT001", "Paracetamol 500mg", "50", "txtSupplier", CStr(supplier("name")), "txtSupplierhidden", CStr(supplier("code")),
-                "txtdocname", CStr(doctor("name")), "hiddocode", CStr(doctor("code")))
-        browser.Post("btSave", " Save[Alt+S] ")
+        SaveOneAndSearch("txtSupplier", CStr(supplier("name")), "txtSupplierhidden", CStr(supplier("code")),
+                         "txtdocname", CStr(doctor("name")), "hiddocode", CStr(doctor("code")))
         Assert.Equal({"SU2", "DR1"}, TestDb.Query("SELECT su_code, inc_docode FROM indentdetail").Rows(0).ItemArray)
-        browser.Post("btnView", " View [Alt+V]")
-        browser.Post("__EVENTTARGET", "btnSearch")
         browser.Post(browser.Names("RptView", "ImageButton1").Single() & ".", "")
         Assert.Equal({"Apex Pharma Supplies", "Dr. Anita Rao"}, {browser.Values("txtSupplierbind").Single(), browser.Values("txtdocnamebind").Single()})
     End Sub
