@@ -581,6 +581,7 @@ Partial Class PharmacyStore_Indent_Preparation2
                             NewRow("DISPER") = Val(CType(.Items(i1).FindControl("txtDiscPerBind"), HtmlInputText).Value)
                             NewRow("ITN_ORIGINALMRP") = Val(CType(.Items(i1).FindControl("txtMrpBind"), HtmlInputText).Value)
                             If CType(.Items(i1).FindControl("hidRemoved"), HtmlInputHidden).Value <> "1" Then
+                                V = V + 1
                             Else
 
                                 V = V - 1
