@@ -4,7 +4,6 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
 
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control63() As Global.System.Web.UI.HtmlControls.HtmlInputText
-        Dim __ctrl As Global.System.Web.UI.HtmlControls.HtmlInputText
         Dim __result As Global.System.Web.UI.HtmlControls.HtmlInputText = New Global.System.Web.UI.HtmlControls.HtmlInputText
         __result.Attributes.Add("type", "text")
         __result.ID = "txtRatebind"
@@ -14,8 +13,7 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
         __result.Attributes.Add("autofill", "off")
         __result.Attributes.Add("onkeypress", "return numOnly(event);")
         AddHandler __result.DataBinding, AddressOf Me.__DataBinding__control63
-        __ctrl = __result
-        Return __ctrl
+        Return __result
     End Function
 
     Public Sub __DataBinding__control63(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -28,7 +26,6 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
 
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control62() As Global.System.Web.UI.HtmlControls.HtmlTableCell
-        Dim __ctrl As Global.System.Web.UI.HtmlControls.HtmlTableCell
         Dim __result As Global.System.Web.UI.HtmlControls.HtmlTableCell = New Global.System.Web.UI.HtmlControls.HtmlTableCell("td")
         __result.TemplateControl = Me
         __result.Attributes.Add("style", "text-align: right;")
@@ -39,13 +36,11 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
         __output = Me.__BuildControl__control63
         parser.AddParsedSubObject(__output)
         parser.AddParsedSubObject(New Global.System.Web.UI.LiteralControl(vbCrLf & "                                            "))
-        __ctrl = __result
-        Return __ctrl
+        Return __result
     End Function
 
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control65() As Global.System.Web.UI.HtmlControls.HtmlInputText
-        Dim __ctrl As Global.System.Web.UI.HtmlControls.HtmlInputText
         Dim __result As Global.System.Web.UI.HtmlControls.HtmlInputText = New Global.System.Web.UI.HtmlControls.HtmlInputText
         __result.Attributes.Add("type", "text")
         __result.ID = "txtDiscPerBind"
@@ -53,8 +48,7 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
         __result.Attributes.Add("autofill", "off")
         __result.Attributes.Add("onkeypress", "return numOnly(event);")
         AddHandler __result.DataBinding, AddressOf Me.__DataBinding__control65
-        __ctrl = __result
-        Return __ctrl
+        Return __result
     End Function
 
     Public Sub __DataBinding__control65(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -67,7 +61,6 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
 
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control64() As Global.System.Web.UI.HtmlControls.HtmlTableCell
-        Dim __ctrl As Global.System.Web.UI.HtmlControls.HtmlTableCell
         Dim __result As Global.System.Web.UI.HtmlControls.HtmlTableCell = New Global.System.Web.UI.HtmlControls.HtmlTableCell("td")
         __result.TemplateControl = Me
         __result.Attributes.Add("style", "text-align: right;")
@@ -78,13 +71,11 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
         __output = Me.__BuildControl__control65
         parser.AddParsedSubObject(__output)
         parser.AddParsedSubObject(New Global.System.Web.UI.LiteralControl(vbCrLf & "                                            "))
-        __ctrl = __result
-        Return __ctrl
+        Return __result
     End Function
 
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control67() As Global.System.Web.UI.HtmlControls.HtmlInputText
-        Dim __ctrl As Global.System.Web.UI.HtmlControls.HtmlInputText
         Dim __result As Global.System.Web.UI.HtmlControls.HtmlInputText = New Global.System.Web.UI.HtmlControls.HtmlInputText
         __result.Attributes.Add("type", "text")
         __result.ID = "txtMrpBind"
@@ -94,8 +85,7 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
         __result.Attributes.Add("autofill", "off")
         __result.Attributes.Add("onkeypress", "return numOnly(event);")
         AddHandler __result.DataBinding, AddressOf Me.__DataBinding__control67
-        __ctrl = __result
-        Return __ctrl
+        Return __result
     End Function
 
     Public Sub __DataBinding__control67(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -108,7 +98,6 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
 
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control66() As Global.System.Web.UI.HtmlControls.HtmlTableCell
-        Dim __ctrl As Global.System.Web.UI.HtmlControls.HtmlTableCell
         Dim __result As Global.System.Web.UI.HtmlControls.HtmlTableCell = New Global.System.Web.UI.HtmlControls.HtmlTableCell("td")
         __result.TemplateControl = Me
         __result.Attributes.Add("style", "text-align: right;")
@@ -119,13 +108,11 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
         __output = Me.__BuildControl__control67
         parser.AddParsedSubObject(__output)
         parser.AddParsedSubObject(New Global.System.Web.UI.LiteralControl(vbCrLf & "                                            "))
-        __ctrl = __result
-        Return __ctrl
+        Return __result
     End Function
 
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control69() As Global.System.Web.UI.HtmlControls.HtmlInputText
-        Dim __ctrl As Global.System.Web.UI.HtmlControls.HtmlInputText
         Dim __result As Global.System.Web.UI.HtmlControls.HtmlInputText = New Global.System.Web.UI.HtmlControls.HtmlInputText
         __result.Attributes.Add("type", "text")
         __result.ID = "txtSalesbind"
@@ -135,8 +122,7 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
         __result.Attributes.Add("autofill", "off")
         __result.Attributes.Add("onkeypress", "return numOnly(event);")
         AddHandler __result.DataBinding, AddressOf Me.__DataBinding__control69
-        __ctrl = __result
-        Return __ctrl
+        Return __result
     End Function
 
     Public Sub __DataBinding__control69(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -149,7 +135,6 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
 
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control68() As Global.System.Web.UI.HtmlControls.HtmlTableCell
-        Dim __ctrl As Global.System.Web.UI.HtmlControls.HtmlTableCell
         Dim __result As Global.System.Web.UI.HtmlControls.HtmlTableCell = New Global.System.Web.UI.HtmlControls.HtmlTableCell("td")
         __result.TemplateControl = Me
         __result.Attributes.Add("style", "text-align: right;")
@@ -160,13 +145,11 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
         __output = Me.__BuildControl__control69
         parser.AddParsedSubObject(__output)
         parser.AddParsedSubObject(New Global.System.Web.UI.LiteralControl(vbCrLf & "                                            "))
-        __ctrl = __result
-        Return __ctrl
+        Return __result
     End Function
 
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control71() As Global.System.Web.UI.HtmlControls.HtmlInputText
-        Dim __ctrl As Global.System.Web.UI.HtmlControls.HtmlInputText
         Dim __result As Global.System.Web.UI.HtmlControls.HtmlInputText = New Global.System.Web.UI.HtmlControls.HtmlInputText
         __result.Attributes.Add("type", "text")
         __result.ID = "txtDatebind"
@@ -175,8 +158,7 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
         __result.Attributes.Add("style", "width: 6em;")
         __result.Attributes.Add("autofill", "off")
         AddHandler __result.DataBinding, AddressOf Me.__DataBinding__control71
-        __ctrl = __result
-        Return __ctrl
+        Return __result
     End Function
 
     Public Sub __DataBinding__control71(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -189,7 +171,6 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
 
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control70() As Global.System.Web.UI.HtmlControls.HtmlTableCell
-        Dim __ctrl As Global.System.Web.UI.HtmlControls.HtmlTableCell
         Dim __result As Global.System.Web.UI.HtmlControls.HtmlTableCell = New Global.System.Web.UI.HtmlControls.HtmlTableCell("td")
         __result.TemplateControl = Me
         __result.Attributes.Add("style", "display: none;")
@@ -200,13 +181,11 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
         __output = Me.__BuildControl__control71
         parser.AddParsedSubObject(__output)
         parser.AddParsedSubObject(New Global.System.Web.UI.LiteralControl(vbCrLf & "                                            "))
-        __ctrl = __result
-        Return __ctrl
+        Return __result
     End Function
 
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control73() As Global.System.Web.UI.HtmlControls.HtmlInputText
-        Dim __ctrl As Global.System.Web.UI.HtmlControls.HtmlInputText
         Dim __result As Global.System.Web.UI.HtmlControls.HtmlInputText = New Global.System.Web.UI.HtmlControls.HtmlInputText
         __result.Attributes.Add("type", "text")
         __result.ID = "txtUnitbind"
@@ -215,8 +194,7 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
         __result.Attributes.Add("autofill", "off")
         __result.Attributes.Add("readonly", "readonly")
         AddHandler __result.DataBinding, AddressOf Me.__DataBinding__control73
-        __ctrl = __result
-        Return __ctrl
+        Return __result
     End Function
 
     Public Sub __DataBinding__control73(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -229,7 +207,6 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
 
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control72() As Global.System.Web.UI.HtmlControls.HtmlTableCell
-        Dim __ctrl As Global.System.Web.UI.HtmlControls.HtmlTableCell
         Dim __result As Global.System.Web.UI.HtmlControls.HtmlTableCell = New Global.System.Web.UI.HtmlControls.HtmlTableCell("td")
         __result.TemplateControl = Me
         __result.Attributes.Add("style", "display: none;")
@@ -240,13 +217,11 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
         __output = Me.__BuildControl__control73
         parser.AddParsedSubObject(__output)
         parser.AddParsedSubObject(New Global.System.Web.UI.LiteralControl(vbCrLf & "                                            "))
-        __ctrl = __result
-        Return __ctrl
+        Return __result
     End Function
 
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control74() As Global.System.Web.UI.WebControls.ImageButton
-        Dim __ctrl As Global.System.Web.UI.WebControls.ImageButton
         Dim __result As Global.System.Web.UI.WebControls.ImageButton = New Global.System.Web.UI.WebControls.ImageButton
         __result.TemplateControl = Me
         __result.ApplyStyleSheetSkin(Me)
@@ -258,8 +233,7 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
         __result.CssClass = "NewButton edtbtn"
         __result.ToolTip = "Edit Item"
         AddHandler __result.DataBinding, AddressOf Me.__DataBinding__control74
-        __ctrl = __result
-        Return __ctrl
+        Return __result
     End Function
 
     Public Sub __DataBinding__control74(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -272,14 +246,12 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
 
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control75() As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-        Dim __ctrl As Global.System.Web.UI.HtmlControls.HtmlInputHidden
         Dim __result As Global.System.Web.UI.HtmlControls.HtmlInputHidden = New Global.System.Web.UI.HtmlControls.HtmlInputHidden
         __result.TemplateControl = Me
         __result.Attributes.Add("type", "hidden")
         __result.ID = "HidSaved"
         AddHandler __result.DataBinding, AddressOf Me.__DataBinding__control75
-        __ctrl = __result
-        Return __ctrl
+        Return __result
     End Function
 
     Public Sub __DataBinding__control75(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -292,14 +264,12 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
 
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control76() As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-        Dim __ctrl As Global.System.Web.UI.HtmlControls.HtmlInputHidden
         Dim __result As Global.System.Web.UI.HtmlControls.HtmlInputHidden = New Global.System.Web.UI.HtmlControls.HtmlInputHidden
         __result.TemplateControl = Me
         __result.Attributes.Add("type", "hidden")
         __result.ID = "hidRemoved"
         AddHandler __result.DataBinding, AddressOf Me.__DataBinding__control76
-        __ctrl = __result
-        Return __ctrl
+        Return __result
     End Function
 
     Public Sub __DataBinding__control76(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -312,7 +282,6 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
 
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control77() As Global.System.Web.UI.WebControls.ImageButton
-        Dim __ctrl As Global.System.Web.UI.WebControls.ImageButton
         Dim __result As Global.System.Web.UI.WebControls.ImageButton = New Global.System.Web.UI.WebControls.ImageButton
         __result.TemplateControl = Me
         __result.ApplyStyleSheetSkin(Me)
@@ -325,8 +294,7 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
         __result.ToolTip = "Delete Row"
         __result.CommandName = "DeleteRow"
         AddHandler __result.DataBinding, AddressOf Me.__DataBinding__control77
-        __ctrl = __result
-        Return __ctrl
+        Return __result
     End Function
 
     Public Sub __DataBinding__control77(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -339,14 +307,12 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
 
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control78() As Global.System.Web.UI.DataBoundLiteralControl
-        Dim __ctrl As Global.System.Web.UI.DataBoundLiteralControl
         Dim __result As Global.System.Web.UI.DataBoundLiteralControl = New Global.System.Web.UI.DataBoundLiteralControl(2, 1)
         __result.TemplateControl = Me
         __result.SetStaticString(0, vbCrLf & "                                                <a name='")
         __result.SetStaticString(1, "'></a>" & vbCrLf & "                                            </td>" & vbCrLf & "                                        </tr>" & vbCrLf & "                                    ")
         AddHandler __result.DataBinding, AddressOf Me.__DataBind__control78
-        __ctrl = __result
-        Return __ctrl
+        Return __result
     End Function
 
     Public Sub __DataBind__control78(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -451,13 +417,11 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
 
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control80() As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-        Dim __ctrl As Global.System.Web.UI.HtmlControls.HtmlInputHidden
         Dim __result As Global.System.Web.UI.HtmlControls.HtmlInputHidden = New Global.System.Web.UI.HtmlControls.HtmlInputHidden
         __result.TemplateControl = Me
         __result.Attributes.Add("type", "hidden")
         __result.ID = "footerslno"
-        __ctrl = __result
-        Return __ctrl
+        Return __result
     End Function
 
 End Class

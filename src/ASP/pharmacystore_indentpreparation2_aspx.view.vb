@@ -12,14 +12,11 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
         Dim container As RepeaterItem
         Dim target As HtmlInputText = CType(sender, HtmlInputText)
         container = CType(target.BindingContainer, RepeaterItem)
-        Dim boundControl As HtmlInputText = target
-        Dim dataItem As Object = container.DataItem
-        boundControl.Value = System.Convert.ToString(dataItem("INC_TYPE"), System.Globalization.CultureInfo.CurrentCulture)
+        target.Value = System.Convert.ToString(container.DataItem("INC_TYPE"), System.Globalization.CultureInfo.CurrentCulture)
     End Sub
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control133() As HtmlInputText
-        Dim result As HtmlInputText
         Dim ctrl As New HtmlInputText()
         ctrl.TemplateControl = Me
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "text")
@@ -28,22 +25,18 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
         CType(ctrl, IAttributeAccessor).SetAttribute("style", "width: 90%;")
         CType(ctrl, IAttributeAccessor).SetAttribute("readonly", "readonly")
         AddHandler ctrl.DataBinding, AddressOf __DataBinding__control133
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     Public Sub __DataBinding__control133(ByVal sender As Object, ByVal e As EventArgs)
         Dim container As RepeaterItem
         Dim target As HtmlInputText = CType(sender, HtmlInputText)
         container = CType(target.BindingContainer, RepeaterItem)
-        Dim boundControl As HtmlInputText = target
-        Dim dataItem As Object = container.DataItem
-        boundControl.Value = System.Convert.ToString(dataItem("INC_REMARK"), System.Globalization.CultureInfo.CurrentCulture)
+        target.Value = System.Convert.ToString(container.DataItem("INC_REMARK"), System.Globalization.CultureInfo.CurrentCulture)
     End Sub
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control134() As HtmlInputText
-        Dim result As HtmlInputText
         Dim ctrl As New HtmlInputText()
         ctrl.TemplateControl = Me
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "text")
@@ -52,65 +45,52 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
         CType(ctrl, IAttributeAccessor).SetAttribute("class", "input_allocate4")
         CType(ctrl, IAttributeAccessor).SetAttribute("style", "width: 80%;")
         AddHandler ctrl.DataBinding, AddressOf __DataBinding__control134
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     Public Sub __DataBinding__control134(ByVal sender As Object, ByVal e As EventArgs)
         Dim container As RepeaterItem
         Dim target As HtmlInputText = CType(sender, HtmlInputText)
         container = CType(target.BindingContainer, RepeaterItem)
-        Dim boundControl As HtmlInputText = target
-        Dim dataItem As Object = container.DataItem
-        boundControl.Value = System.Convert.ToString(dataItem("USC_NAME"), System.Globalization.CultureInfo.CurrentCulture)
+        target.Value = System.Convert.ToString(container.DataItem("USC_NAME"), System.Globalization.CultureInfo.CurrentCulture)
     End Sub
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control135() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As New HtmlInputHidden()
         ctrl.TemplateControl = Me
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hidCancelStatus"
         AddHandler ctrl.DataBinding, AddressOf __DataBinding__control135
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     Public Sub __DataBinding__control135(ByVal sender As Object, ByVal e As EventArgs)
         Dim container As RepeaterItem
         Dim target As HtmlInputHidden = CType(sender, HtmlInputHidden)
         container = CType(target.BindingContainer, RepeaterItem)
-        Dim boundControl As HtmlInputHidden = target
-        Dim dataItem As Object = container.DataItem
-        boundControl.Value = System.Convert.ToString(dataItem("INC_CANCEL"), System.Globalization.CultureInfo.CurrentCulture)
+        target.Value = System.Convert.ToString(container.DataItem("INC_CANCEL"), System.Globalization.CultureInfo.CurrentCulture)
     End Sub
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control136() As DataBoundLiteralControl
-        Dim result As DataBoundLiteralControl
         Dim ctrl As New DataBoundLiteralControl(2, 1)
         ctrl.TemplateControl = Me
         ctrl.SetStaticString(0, vbCrLf & "                                            <div class=""LGShadow"" ")
         ctrl.SetStaticString(1, ">" & vbCrLf & "                                                Cancelled</div>" & vbCrLf & "                                        </td>" & vbCrLf & "                                        <td class='' style=""width: 5%; text-align: center;"">" & vbCrLf & "                                            ")
         AddHandler ctrl.DataBinding, AddressOf __DataBind__control136
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     Public Sub __DataBind__control136(ByVal sender As Object, ByVal e As EventArgs)
         Dim container As RepeaterItem
         Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
         container = CType(target.BindingContainer, RepeaterItem)
-        Dim boundControl As DataBoundLiteralControl = target
-        Dim index As Integer = 0
-        Dim dataItem As Object = container.DataItem
-        boundControl.SetDataBoundString(index, System.Convert.ToString(IIf(dataItem("INC_CANCEL") = "Y", "style='background-color: #AAB4DC; border-radius: 5px; padding: 3px;'", "style='display:none;'"), System.Globalization.CultureInfo.CurrentCulture))
+        target.SetDataBoundString(0, System.Convert.ToString(IIf(container.DataItem("INC_CANCEL") = "Y", "style='background-color: #AAB4DC; border-radius: 5px; padding: 3px;'", "style='display:none;'"), System.Globalization.CultureInfo.CurrentCulture))
     End Sub
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control137() As ImageButton
-        Dim result As ImageButton
         Dim ctrl As New ImageButton()
         ctrl.TemplateControl = Me
         ctrl.ApplyStyleSheetSkin(Me)
@@ -121,17 +101,14 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
         ctrl.CssClass = "NewButton"
         ctrl.ToolTip = "Edit Item"
         AddHandler ctrl.DataBinding, AddressOf __DataBinding__control137
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     Public Sub __DataBinding__control137(ByVal sender As Object, ByVal e As EventArgs)
         Dim container As RepeaterItem
         Dim target As ImageButton = CType(sender, ImageButton)
         container = CType(target.BindingContainer, RepeaterItem)
-        Dim boundControl As ImageButton = target
-        Dim dataItem As Object = container.DataItem
-        boundControl.CommandArgument = System.Convert.ToString(dataItem("INC_SLNO"), System.Globalization.CultureInfo.CurrentCulture)
+        target.CommandArgument = System.Convert.ToString(container.DataItem("INC_SLNO"), System.Globalization.CultureInfo.CurrentCulture)
     End Sub
 
     <System.Diagnostics.DebuggerNonUserCode()>
@@ -177,19 +154,16 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlRptView() As Repeater
-        Dim result As Repeater
         Dim ctrl As New Repeater()
         RptView = ctrl
         ctrl.HeaderTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control125))
         ctrl.ItemTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control126))
         ctrl.ID = "RptView"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlBtnCancel() As Button
-        Dim result As Button
         Dim ctrl As New Button()
         BtnCancel = ctrl
         ctrl.ApplyStyleSheetSkin(Me)
@@ -198,13 +172,11 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
         ctrl.Text = " Close "
         ctrl.ToolTip = "Close Window"
         CType(ctrl, IAttributeAccessor).SetAttribute("Style", "margin-right: 5px; width: 100px;")
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlDivView() As HtmlGenericControl
-        Dim result As HtmlGenericControl
         Dim ctrl As New HtmlGenericControl("div")
         DivView = ctrl
         ctrl.ID = "DivView"
@@ -238,48 +210,40 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
         cancelButton = __BuildControlBtnCancel()
         parser.AddParsedSubObject(cancelButton)
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                        </div>" & vbCrLf & "                    "))
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlhidScrollHeight() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As New HtmlInputHidden()
         hidScrollHeight = ctrl
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hidScrollHeight"
         ctrl.ClientIDMode = ClientIDMode.Static
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlhidLastedititem() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As New HtmlInputHidden()
         hidLastedititem = ctrl
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hidLastedititem"
         ctrl.ClientIDMode = ClientIDMode.Static
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlhdnNetAmount() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As New HtmlInputHidden()
         hdnNetAmount = ctrl
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hdnNetAmount"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlbtnEntryCancel() As Button
-        Dim result As Button
         Dim ctrl As New Button()
         btnEntryCancel = ctrl
         ctrl.ApplyStyleSheetSkin(Me)
@@ -289,13 +253,11 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
         ctrl.ToolTip = "New"
         CType(ctrl, IAttributeAccessor).SetAttribute("Style", "margin-right: 5px; width: 100px;")
         ctrl.AccessKey = "N"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlbtnView() As Button
-        Dim result As Button
         Dim ctrl As New Button()
         btnView = ctrl
         ctrl.ApplyStyleSheetSkin(Me)
@@ -305,13 +267,11 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
         ctrl.ToolTip = "View"
         CType(ctrl, IAttributeAccessor).SetAttribute("Style", "margin-right: 5px; width: 100px;")
         ctrl.AccessKey = "V"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlbtSave() As Button
-        Dim result As Button
         Dim ctrl As New Button()
         btSave = ctrl
         ctrl.ApplyStyleSheetSkin(Me)
@@ -320,13 +280,11 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
         ctrl.Text = " Save[Alt+S] "
         ctrl.ToolTip = "Save [Alt+S]"
         CType(ctrl, IAttributeAccessor).SetAttribute("Style", "margin-right: 5px; width: 100px;")
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlBtnDelete() As HtmlInputButton
-        Dim result As HtmlInputButton
         Dim ctrl As New HtmlInputButton()
         BtnDelete = ctrl
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "button")
@@ -335,13 +293,11 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
         ctrl.Value = "Delete"
         CType(ctrl, IAttributeAccessor).SetAttribute("class", "NewButton")
         CType(ctrl, IAttributeAccessor).SetAttribute("style", "margin-right: 5px; width: 100px;")
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlBtnTepDelete() As HtmlInputButton
-        Dim result As HtmlInputButton
         Dim ctrl As New HtmlInputButton()
         BtnTepDelete = ctrl
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "button")
@@ -349,13 +305,11 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
         ctrl.Value = "Delete"
         CType(ctrl, IAttributeAccessor).SetAttribute("class", "NewButton")
         CType(ctrl, IAttributeAccessor).SetAttribute("style", "margin-right: 5px; width: 100px; display: none;")
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlBtnClose() As Button
-        Dim result As Button
         Dim ctrl As New Button()
         BtnClose = ctrl
         ctrl.ApplyStyleSheetSkin(Me)
@@ -364,13 +318,11 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
         ctrl.Text = " Close[Alt+C] "
         ctrl.ToolTip = "Close"
         CType(ctrl, IAttributeAccessor).SetAttribute("Style", "margin-right: 5px; width: 100px;")
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlbtnPrint() As Button
-        Dim result As Button
         Dim ctrl As New Button()
         btnPrint = ctrl
         ctrl.ApplyStyleSheetSkin(Me)
@@ -381,24 +333,20 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
         CType(ctrl, IAttributeAccessor).SetAttribute("Style", "margin-right: 5px; width: 100px")
         ctrl.OnClientClick = "PrintInfo();"
         ctrl.Visible = False
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlhdnpramQtnbased() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As New HtmlInputHidden()
         hdnpramQtnbased = ctrl
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hdnpramQtnbased"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControldivFooterTools() As HtmlGenericControl
-        Dim result As HtmlGenericControl
         Dim ctrl As New HtmlGenericControl("div")
         divFooterTools = ctrl
         ctrl.ID = "divFooterTools"
@@ -445,13 +393,11 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
         qtnBasedHidden = __BuildControlhdnpramQtnbased()
         parser.AddParsedSubObject(qtnBasedHidden)
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                    "))
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControldivmaincontents() As HtmlGenericControl
-        Dim result As HtmlGenericControl
         Dim ctrl As New HtmlGenericControl("div")
         divmaincontents = ctrl
         ctrl.TemplateControl = Me
@@ -468,8 +414,7 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
         footerDiv = __BuildControldivFooterTools()
         parser.AddParsedSubObject(footerDiv)
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                "))
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
@@ -488,42 +433,34 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control139() As AsyncPostBackTrigger
-        Dim result As AsyncPostBackTrigger
         Dim trigger As New AsyncPostBackTrigger()
         trigger.ControlID = "btSave"
         trigger.EventName = "Click"
-        result = trigger
-        Return result
+        Return trigger
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control140() As AsyncPostBackTrigger
-        Dim result As AsyncPostBackTrigger
         Dim trigger As New AsyncPostBackTrigger()
         trigger.ControlID = "BtnDelete"
         trigger.EventName = "ServerClick"
-        result = trigger
-        Return result
+        Return trigger
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control141() As AsyncPostBackTrigger
-        Dim result As AsyncPostBackTrigger
         Dim trigger As New AsyncPostBackTrigger()
         trigger.ControlID = "BtnClose"
         trigger.EventName = "Click"
-        result = trigger
-        Return result
+        Return trigger
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control142() As AsyncPostBackTrigger
-        Dim result As AsyncPostBackTrigger
         Dim trigger As New AsyncPostBackTrigger()
         trigger.ControlID = "btnPrint"
         trigger.EventName = "Click"
-        result = trigger
-        Return result
+        Return trigger
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
