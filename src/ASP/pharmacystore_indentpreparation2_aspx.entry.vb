@@ -240,11 +240,11 @@ Namespace ASP
             __ctrl.TemplateControl = Me
             __ctrl.SetStaticString(0, vbCrLf & "                                            ")
             __ctrl.SetStaticString(1, vbCrLf & "                                        </td>" & vbCrLf & "                                        <td style=""width: 10%;"">" & vbCrLf & "                                            ")
-            AddHandler __ctrl.DataBinding, AddressOf __DataBind__control128
+            AddHandler __ctrl.DataBinding, AddressOf __DataBinding__control128
             Return __ctrl
         End Function
 
-        Public Sub __DataBind__control128(ByVal sender As Object, ByVal e As EventArgs)
+        Public Sub __DataBinding__control128(ByVal sender As Object, ByVal e As EventArgs)
             Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
             Dim container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
             target.SetDataBoundString(0, System.Convert.ToString(container.ItemIndex + 1, System.Globalization.CultureInfo.CurrentCulture))

@@ -311,11 +311,11 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
         __result.TemplateControl = Me
         __result.SetStaticString(0, vbCrLf & "                                                <a name='")
         __result.SetStaticString(1, "'></a>" & vbCrLf & "                                            </td>" & vbCrLf & "                                        </tr>" & vbCrLf & "                                    ")
-        AddHandler __result.DataBinding, AddressOf Me.__DataBind__control78
+        AddHandler __result.DataBinding, AddressOf Me.__DataBinding__control78
         Return __result
     End Function
 
-    Public Sub __DataBind__control78(ByVal sender As Object, ByVal e As System.EventArgs)
+    Public Sub __DataBinding__control78(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim Container As Global.System.Web.UI.WebControls.RepeaterItem
         Dim target As Global.System.Web.UI.DataBoundLiteralControl
         target = CType(sender, Global.System.Web.UI.DataBoundLiteralControl)

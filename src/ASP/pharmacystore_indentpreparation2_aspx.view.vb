@@ -78,11 +78,11 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
         ctrl.TemplateControl = Me
         ctrl.SetStaticString(0, vbCrLf & "                                            <div class=""LGShadow"" ")
         ctrl.SetStaticString(1, ">" & vbCrLf & "                                                Cancelled</div>" & vbCrLf & "                                        </td>" & vbCrLf & "                                        <td class='' style=""width: 5%; text-align: center;"">" & vbCrLf & "                                            ")
-        AddHandler ctrl.DataBinding, AddressOf __DataBind__control136
+        AddHandler ctrl.DataBinding, AddressOf __DataBinding__control136
         Return ctrl
     End Function
 
-    Public Sub __DataBind__control136(ByVal sender As Object, ByVal e As EventArgs)
+    Public Sub __DataBinding__control136(ByVal sender As Object, ByVal e As EventArgs)
         Dim container As RepeaterItem
         Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
         container = CType(target.BindingContainer, RepeaterItem)
@@ -113,26 +113,26 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Sub __BuildControl__control126(ByVal __ctrl As Control)
-        Dim hiddenField As HtmlInputHidden
+        Dim slnoHidden As HtmlInputHidden
         Dim cancelLiteral As DataBoundLiteralControl
         Dim editButton As ImageButton
-        Dim boundLiteral As DataBoundLiteralControl
-        Dim textBox1, textBox2, textBox3, typeTextBox, remarkTextBox, userTextBox As HtmlInputText
+        Dim serialLiteral As DataBoundLiteralControl
+        Dim indentNoTextBox, dateTextBox, outletTextBox, typeTextBox, remarkTextBox, userTextBox As HtmlInputText
         Dim cancelHidden As HtmlInputHidden
         Dim parser As IParserAccessor = __ctrl
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                    <tr bgcolor=""#f0efef"" id=""lstrow"">" & vbCrLf & "                                        <td style=""width: 5%;"">" & vbCrLf & "                                            "))
-        hiddenField = __BuildControl__control127()
-        parser.AddParsedSubObject(hiddenField)
-        boundLiteral = __BuildControl__control128()
-        parser.AddParsedSubObject(boundLiteral)
-        textBox1 = __BuildControl__control129()
-        parser.AddParsedSubObject(textBox1)
+        slnoHidden = __BuildControl__control127()
+        parser.AddParsedSubObject(slnoHidden)
+        serialLiteral = __BuildControl__control128()
+        parser.AddParsedSubObject(serialLiteral)
+        indentNoTextBox = __BuildControl__control129()
+        parser.AddParsedSubObject(indentNoTextBox)
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                        </td>" & vbCrLf & "                                        <td style=""width: 7%;"">" & vbCrLf & "                                            "))
-        textBox2 = __BuildControl__control130()
-        parser.AddParsedSubObject(textBox2)
+        dateTextBox = __BuildControl__control130()
+        parser.AddParsedSubObject(dateTextBox)
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                        </td>" & vbCrLf & "                                        <td style=""width: 13%;"">" & vbCrLf & "                                            "))
-        textBox3 = __BuildControl__control131()
-        parser.AddParsedSubObject(textBox3)
+        outletTextBox = __BuildControl__control131()
+        parser.AddParsedSubObject(outletTextBox)
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                        </td>" & vbCrLf & "                                        <td style=""width: 10%;"">" & vbCrLf & "                                            "))
         typeTextBox = __BuildControl__control132()
         parser.AddParsedSubObject(typeTextBox)
@@ -182,7 +182,7 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
         ctrl.ID = "DivView"
         ctrl.Visible = False
         CType(ctrl, IAttributeAccessor).SetAttribute("style", "height: 96% !important; border: none;")
-        Dim fromDateText, toDateText, indentNoText As HtmlInputText
+        Dim fromDateText, toDateText, indentNoTextBox As HtmlInputText
         Dim typeCombo As DropDownList
         Dim searchButton As HtmlInputButton
         Dim viewRepeater As Repeater
@@ -195,8 +195,8 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
         toDateText = __BuildControltxttoDate()
         parser.AddParsedSubObject(toDateText)
         parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(65105, 261, True))
-        indentNoText = __BuildControltxtIndentNo()
-        parser.AddParsedSubObject(indentNoText)
+        indentNoTextBox = __BuildControltxtIndentNo()
+        parser.AddParsedSubObject(indentNoTextBox)
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                    </td>" & vbCrLf & "                                    <td>" & vbCrLf & "                                        Type</td>" & vbCrLf & "                                        <td>" & vbCrLf & "                                            "))
         typeCombo = __BuildControlCmbType()
         parser.AddParsedSubObject(typeCombo)
