@@ -5,10 +5,10 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
     Inherits Global.PharmacyStore_Indent_Preparation2
 
     '''<summary>
-    '''__BuildControlDivFunctionKeys méthode.
+    '''__BuildControlDivFunctionKeys method.
     '''</summary>
     '''<remarks>
-    '''Auto-generated méthode.
+    '''Auto-generated method.
     '''</remarks>
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Function __BuildControlDivFunctionKeys() As System.Web.UI.HtmlControls.HtmlGenericControl
@@ -29,10 +29,10 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
     End Function
 
     '''<summary>
-    '''__BuildControltxtItemSearch méthode.
+    '''__BuildControltxtItemSearch method.
     '''</summary>
     '''<remarks>
-    '''Auto-generated méthode.
+    '''Auto-generated method.
     '''</remarks>
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Function __BuildControltxtItemSearch() As System.Web.UI.HtmlControls.HtmlInputText
@@ -47,10 +47,10 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
     End Function
 
     '''<summary>
-    '''__BuildControldivItemSearch méthode.
+    '''__BuildControldivItemSearch method.
     '''</summary>
     '''<remarks>
-    '''Auto-generated méthode.
+    '''Auto-generated method.
     '''</remarks>
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Function __BuildControldivItemSearch() As System.Web.UI.HtmlControls.HtmlGenericControl
@@ -69,10 +69,10 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
     End Function
 
     '''<summary>
-    '''__BuildControl__control19 méthode.
+    '''__BuildControl__control19 method.
     '''</summary>
     '''<remarks>
-    '''Auto-generated méthode.
+    '''Auto-generated method.
     '''</remarks>
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Function __BuildControl__control19() As System.Web.UI.HtmlControls.HtmlTableCell
@@ -87,10 +87,10 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
     End Function
 
     '''<summary>
-    '''__BuildControl__control20 méthode.
+    '''__BuildControl__control20 method.
     '''</summary>
     '''<remarks>
-    '''Auto-generated méthode.
+    '''Auto-generated method.
     '''</remarks>
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Function __BuildControl__control20() As System.Web.UI.HtmlControls.HtmlTableCell
@@ -105,10 +105,10 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
     End Function
 
     '''<summary>
-    '''__BuildControl__control21 méthode.
+    '''__BuildControl__control21 method.
     '''</summary>
     '''<remarks>
-    '''Auto-generated méthode.
+    '''Auto-generated method.
     '''</remarks>
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Function __BuildControl__control21() As System.Web.UI.HtmlControls.HtmlTableCell
@@ -123,10 +123,10 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
     End Function
 
     '''<summary>
-    '''__BuildControl__control22 méthode.
+    '''__BuildControl__control22 method.
     '''</summary>
     '''<remarks>
-    '''Auto-generated méthode.
+    '''Auto-generated method.
     '''</remarks>
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Function __BuildControl__control22() As System.Web.UI.HtmlControls.HtmlTableCell
@@ -141,10 +141,10 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
     End Function
 
     '''<summary>
-    '''__BuildControl__control23 méthode.
+    '''__BuildControl__control23 method.
     '''</summary>
     '''<remarks>
-    '''Auto-generated méthode.
+    '''Auto-generated method.
     '''</remarks>
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Function __BuildControl__control23() As System.Web.UI.HtmlControls.HtmlTableCell
@@ -159,10 +159,10 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
     End Function
 
     '''<summary>
-    '''__BuildControl__control24 méthode.
+    '''__BuildControl__control24 method.
     '''</summary>
     '''<remarks>
-    '''Auto-generated méthode.
+    '''Auto-generated method.
     '''</remarks>
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Function __BuildControl__control24() As System.Web.UI.HtmlControls.HtmlTableCell
@@ -177,10 +177,10 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
     End Function
 
     '''<summary>
-    '''__BuildControl__control25 méthode.
+    '''__BuildControl__control25 method.
     '''</summary>
     '''<remarks>
-    '''Auto-generated méthode.
+    '''Auto-generated method.
     '''</remarks>
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Function __BuildControl__control25() As System.Web.UI.HtmlControls.HtmlTableCell
@@ -195,10 +195,10 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
     End Function
 
     '''<summary>
-    '''__BuildControl__control26 méthode.
+    '''__BuildControl__control26 method.
     '''</summary>
     '''<remarks>
-    '''Auto-generated méthode.
+    '''Auto-generated method.
     '''</remarks>
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Function __BuildControl__control26() As System.Web.UI.HtmlControls.HtmlTableCell
@@ -213,10 +213,10 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
     End Function
 
     '''<summary>
-    '''__BuildControl__control27 méthode.
+    '''__BuildControl__control27 method.
     '''</summary>
     '''<remarks>
-    '''Auto-generated méthode.
+    '''Auto-generated method.
     '''</remarks>
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Function __BuildControl__control27() As System.Web.UI.HtmlControls.HtmlTableCell
@@ -231,10 +231,10 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
     End Function
 
     '''<summary>
-    '''__BuildControl__control28 méthode.
+    '''__BuildControl__control28 method.
     '''</summary>
     '''<remarks>
-    '''Auto-generated méthode.
+    '''Auto-generated method.
     '''</remarks>
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Function __BuildControl__control28() As System.Web.UI.HtmlControls.HtmlTableCell
@@ -249,10 +249,10 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
     End Function
 
     '''<summary>
-    '''__BuildControl__control29 méthode.
+    '''__BuildControl__control29 method.
     '''</summary>
     '''<remarks>
-    '''Auto-generated méthode.
+    '''Auto-generated method.
     '''</remarks>
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Function __BuildControl__control29() As System.Web.UI.HtmlControls.HtmlTableCell
@@ -267,10 +267,10 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
     End Function
 
     '''<summary>
-    '''__BuildControl__control30 méthode.
+    '''__BuildControl__control30 method.
     '''</summary>
     '''<remarks>
-    '''Auto-generated méthode.
+    '''Auto-generated method.
     '''</remarks>
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Function __BuildControl__control30() As System.Web.UI.HtmlControls.HtmlTableCell
@@ -285,10 +285,10 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
     End Function
 
     '''<summary>
-    '''__BuildControl__control31 méthode.
+    '''__BuildControl__control31 method.
     '''</summary>
     '''<remarks>
-    '''Auto-generated méthode.
+    '''Auto-generated method.
     '''</remarks>
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Function __BuildControl__control31() As System.Web.UI.HtmlControls.HtmlTableCell
@@ -303,10 +303,10 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
     End Function
 
     '''<summary>
-    '''__BuildControl__control32 méthode.
+    '''__BuildControl__control32 method.
     '''</summary>
     '''<remarks>
-    '''Auto-generated méthode.
+    '''Auto-generated method.
     '''</remarks>
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Function __BuildControl__control32() As System.Web.UI.HtmlControls.HtmlTableCell
@@ -321,10 +321,10 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
     End Function
 
     '''<summary>
-    '''__BuildControl__control33 méthode.
+    '''__BuildControl__control33 method.
     '''</summary>
     '''<remarks>
-    '''Auto-generated méthode.
+    '''Auto-generated method.
     '''</remarks>
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Function __BuildControl__control33() As System.Web.UI.HtmlControls.HtmlTableCell
@@ -339,10 +339,10 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
     End Function
 
     '''<summary>
-    '''__BuildControl__control18 méthode.
+    '''__BuildControl__control18 method.
     '''</summary>
     '''<remarks>
-    '''Auto-generated méthode.
+    '''Auto-generated method.
     '''</remarks>
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Sub __BuildControl__control18(ByVal __ctrl As System.Web.UI.Control)
@@ -411,10 +411,10 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
     End Sub
 
     '''<summary>
-    '''__BuildControl__control35 méthode.
+    '''__BuildControl__control35 method.
     '''</summary>
     '''<remarks>
-    '''Auto-generated méthode.
+    '''Auto-generated method.
     '''</remarks>
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Function __BuildControl__control35() As System.Web.UI.DataBoundLiteralControl
@@ -423,17 +423,17 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
         __ctrl.TemplateControl = Me
         __ctrl.SetStaticString(0, Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                        <tr data-slno='")
         __ctrl.SetStaticString(1, "' bgcolor=""#f0efef"" id=""lstrow"">" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                            <td style=""text-align: right; width: 2%;"" id=""tdslno"">" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                ")
-        AddHandler __ctrl.DataBinding, AddressOf Me.__DataBind__control35
+        AddHandler __ctrl.DataBinding, AddressOf Me.__DataBinding__control35
         Return __ctrl
     End Function
 
     '''<summary>
-    '''__DataBind__control35 méthode.
+    '''__DataBinding__control35 method.
     '''</summary>
     '''<remarks>
-    '''Auto-generated méthode.
+    '''Auto-generated method.
     '''</remarks>
-    Public Sub __DataBind__control35(ByVal sender As Object, ByVal e As System.EventArgs)
+    Public Sub __DataBinding__control35(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim target As System.Web.UI.DataBoundLiteralControl
         target = CType(sender, System.Web.UI.DataBoundLiteralControl)
         Dim container As System.Web.UI.WebControls.RepeaterItem
@@ -442,10 +442,10 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
     End Sub
 
     '''<summary>
-    '''__BuildControl__control36 méthode.
+    '''__BuildControl__control36 method.
     '''</summary>
     '''<remarks>
-    '''Auto-generated méthode.
+    '''Auto-generated method.
     '''</remarks>
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Function __BuildControl__control36() As System.Web.UI.HtmlControls.HtmlInputHidden
@@ -459,10 +459,10 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
     End Function
 
     '''<summary>
-    '''__DataBinding__control36 méthode.
+    '''__DataBinding__control36 method.
     '''</summary>
     '''<remarks>
-    '''Auto-generated méthode.
+    '''Auto-generated method.
     '''</remarks>
     Public Sub __DataBinding__control36(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim target As System.Web.UI.HtmlControls.HtmlInputHidden
@@ -473,10 +473,10 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
     End Sub
 
     '''<summary>
-    '''__BuildControl__control37 méthode.
+    '''__BuildControl__control37 method.
     '''</summary>
     '''<remarks>
-    '''Auto-generated méthode.
+    '''Auto-generated method.
     '''</remarks>
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Function __BuildControl__control37() As System.Web.UI.HtmlControls.HtmlInputText
@@ -493,10 +493,10 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
     End Function
 
     '''<summary>
-    '''__DataBinding__control37 méthode.
+    '''__DataBinding__control37 method.
     '''</summary>
     '''<remarks>
-    '''Auto-generated méthode.
+    '''Auto-generated method.
     '''</remarks>
     Public Sub __DataBinding__control37(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim target As System.Web.UI.HtmlControls.HtmlInputText
@@ -507,10 +507,10 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
     End Sub
 
     '''<summary>
-    '''__BuildControl__control39 méthode.
+    '''__BuildControl__control39 method.
     '''</summary>
     '''<remarks>
-    '''Auto-generated méthode.
+    '''Auto-generated method.
     '''</remarks>
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Function __BuildControl__control39() As System.Web.UI.HtmlControls.HtmlInputText
@@ -527,10 +527,10 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
     End Function
 
     '''<summary>
-    '''__DataBinding__control39 méthode.
+    '''__DataBinding__control39 method.
     '''</summary>
     '''<remarks>
-    '''Auto-generated méthode.
+    '''Auto-generated method.
     '''</remarks>
     Public Sub __DataBinding__control39(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim target As System.Web.UI.HtmlControls.HtmlInputText
@@ -541,10 +541,10 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
     End Sub
 
     '''<summary>
-    '''__BuildControl__control40 méthode.
+    '''__BuildControl__control40 method.
     '''</summary>
     '''<remarks>
-    '''Auto-generated méthode.
+    '''Auto-generated method.
     '''</remarks>
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Function __BuildControl__control40() As System.Web.UI.HtmlControls.HtmlInputHidden
@@ -557,10 +557,10 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
     End Function
 
     '''<summary>
-    '''__DataBinding__control40 méthode.
+    '''__DataBinding__control40 method.
     '''</summary>
     '''<remarks>
-    '''Auto-generated méthode.
+    '''Auto-generated method.
     '''</remarks>
     Public Sub __DataBinding__control40(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim target As System.Web.UI.HtmlControls.HtmlInputHidden
@@ -571,10 +571,10 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
     End Sub
 
     '''<summary>
-    '''__BuildControl__control41 méthode.
+    '''__BuildControl__control41 method.
     '''</summary>
     '''<remarks>
-    '''Auto-generated méthode.
+    '''Auto-generated method.
     '''</remarks>
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Function __BuildControl__control41() As System.Web.UI.HtmlControls.HtmlInputHidden
@@ -587,10 +587,10 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
     End Function
 
     '''<summary>
-    '''__DataBinding__control41 méthode.
+    '''__DataBinding__control41 method.
     '''</summary>
     '''<remarks>
-    '''Auto-generated méthode.
+    '''Auto-generated method.
     '''</remarks>
     Public Sub __DataBinding__control41(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim target As System.Web.UI.HtmlControls.HtmlInputHidden
@@ -601,10 +601,10 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
     End Sub
 
     '''<summary>
-    '''__BuildControl__control42 méthode.
+    '''__BuildControl__control42 method.
     '''</summary>
     '''<remarks>
-    '''Auto-generated méthode.
+    '''Auto-generated method.
     '''</remarks>
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Function __BuildControl__control42() As System.Web.UI.HtmlControls.HtmlInputHidden
@@ -617,10 +617,10 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
     End Function
 
     '''<summary>
-    '''__DataBinding__control42 méthode.
+    '''__DataBinding__control42 method.
     '''</summary>
     '''<remarks>
-    '''Auto-generated méthode.
+    '''Auto-generated method.
     '''</remarks>
     Public Sub __DataBinding__control42(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim target As System.Web.UI.HtmlControls.HtmlInputHidden
@@ -631,10 +631,10 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
     End Sub
 
     '''<summary>
-    '''__BuildControl__control43 méthode.
+    '''__BuildControl__control43 method.
     '''</summary>
     '''<remarks>
-    '''Auto-generated méthode.
+    '''Auto-generated method.
     '''</remarks>
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Function __BuildControl__control43() As System.Web.UI.HtmlControls.HtmlInputHidden
@@ -647,10 +647,10 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
     End Function
 
     '''<summary>
-    '''__DataBinding__control43 méthode.
+    '''__DataBinding__control43 method.
     '''</summary>
     '''<remarks>
-    '''Auto-generated méthode.
+    '''Auto-generated method.
     '''</remarks>
     Public Sub __DataBinding__control43(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim target As System.Web.UI.HtmlControls.HtmlInputHidden
@@ -661,10 +661,10 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
     End Sub
 
     '''<summary>
-    '''__BuildControl__control38 méthode.
+    '''__BuildControl__control38 method.
     '''</summary>
     '''<remarks>
-    '''Auto-generated méthode.
+    '''Auto-generated method.
     '''</remarks>
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Function __BuildControl__control38() As System.Web.UI.HtmlControls.HtmlTableCell
@@ -700,10 +700,10 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
     End Function
 
     '''<summary>
-    '''__DataBinding__control38 méthode.
+    '''__DataBinding__control38 method.
     '''</summary>
     '''<remarks>
-    '''Auto-generated méthode.
+    '''Auto-generated method.
     '''</remarks>
     Public Sub __DataBinding__control38(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim target As System.Web.UI.HtmlControls.HtmlTableCell
