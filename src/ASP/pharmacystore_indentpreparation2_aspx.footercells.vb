@@ -74,19 +74,19 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
     Dim __ctrl2, __ctrl3, __ctrl4 As System.Web.UI.HtmlControls.HtmlInputHidden
     Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
 
-    __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(ChrW(13) & ChrW(10) & "                                                "))
+    __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                "))
     __ctrl1 = Me.__BuildControl__control82()
     __parser.AddParsedSubObject(__ctrl1)
-    __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(ChrW(13) & ChrW(10) & "                                                "))
+    __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                "))
     __ctrl2 = Me.__BuildControl__control83()
     __parser.AddParsedSubObject(__ctrl2)
-    __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(ChrW(13) & ChrW(10) & "                                                "))
+    __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                "))
     __ctrl3 = Me.__BuildControl__control84()
     __parser.AddParsedSubObject(__ctrl3)
-    __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(ChrW(13) & ChrW(10) & "                                                "))
+    __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                "))
     __ctrl4 = Me.__BuildControl__control85()
     __parser.AddParsedSubObject(__ctrl4)
-    __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(ChrW(13) & ChrW(10) & "                                            "))
+    __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                            "))
 
     Return __ctrl
 
@@ -102,7 +102,7 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
     __ctrl.ID = "txtComb"
     CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("autocomplete", "off")
     CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("class", "")
-    CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "width: 90%;" & ChrW(13) & ChrW(10) & "                                                    text-align: right;")
+    CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "width: 90%;" & vbCrLf & "                                                    text-align: right;")
     __ctrl.Value = ""
     CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("autofill", "off")
     __ctrl.Disabled = True
@@ -124,10 +124,10 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
     Dim __ctrl1 As System.Web.UI.HtmlControls.HtmlInputText
     Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
 
-    __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(ChrW(13) & ChrW(10) & "                                                "))
+    __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                "))
     __ctrl1 = Me.__BuildControl__control87()
     __parser.AddParsedSubObject(__ctrl1)
-    __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(ChrW(13) & ChrW(10) & "                                            "))
+    __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                            "))
 
     Return __ctrl
 
@@ -179,13 +179,13 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
     Dim __ctrl2 As System.Web.UI.HtmlControls.HtmlInputHidden
     Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
 
-    __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(ChrW(13) & ChrW(10) & "                                                "))
+    __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                "))
     __ctrl1 = Me.__BuildControl__control89()
     __parser.AddParsedSubObject(__ctrl1)
-    __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(ChrW(13) & ChrW(10) & "                                                "))
+    __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                "))
     __ctrl2 = Me.__BuildControl__control90()
     __parser.AddParsedSubObject(__ctrl2)
-    __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(ChrW(13) & ChrW(10) & "                                            "))
+    __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                            "))
 
     Return __ctrl
 
@@ -200,7 +200,7 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
     CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "text")
     __ctrl.ID = "txtManuf"
     CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("autocomplete", "off")
-    CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "width: 90%;" & ChrW(13) & ChrW(10) & "                                                    text-align: right;")
+    CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "width: 90%;" & vbCrLf & "                                                    text-align: right;")
     __ctrl.Value = ""
     CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("autofill", "off")
     __ctrl.Disabled = True
@@ -222,10 +222,10 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
     Dim __ctrl1 As System.Web.UI.HtmlControls.HtmlInputText
     Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
 
-    __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(ChrW(13) & ChrW(10) & "                                                "))
+    __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                "))
     __ctrl1 = Me.__BuildControl__control92()
     __parser.AddParsedSubObject(__ctrl1)
-    __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(ChrW(13) & ChrW(10) & "                                            "))
+    __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                            "))
 
     Return __ctrl
 
@@ -241,7 +241,7 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
     __ctrl.ID = "txtdocname"
     CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("autocomplete", "off")
     CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("class", "")
-    CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "width: 89%;" & ChrW(13) & ChrW(10) & "                                                    text-align: right;")
+    CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "width: 89%;" & vbCrLf & "                                                    text-align: right;")
     __ctrl.Value = ""
     CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("autofill", "off")
     __ctrl.Disabled = True
@@ -277,13 +277,13 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
     Dim __ctrl2 As System.Web.UI.HtmlControls.HtmlInputHidden
     Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
 
-    __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(ChrW(13) & ChrW(10) & "                                                "))
+    __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                "))
     __ctrl1 = Me.__BuildControl__control94()
     __parser.AddParsedSubObject(__ctrl1)
-    __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(ChrW(13) & ChrW(10) & "                                                "))
+    __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                "))
     __ctrl2 = Me.__BuildControl__control95()
     __parser.AddParsedSubObject(__ctrl2)
-    __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(ChrW(13) & ChrW(10) & "                                            "))
+    __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                            "))
 
     Return __ctrl
 
@@ -299,7 +299,7 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
     __ctrl.ID = "Txtstrstock"
     CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("autocomplete", "off")
     CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("class", "")
-    CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "width: 82%;" & ChrW(13) & ChrW(10) & "                                                    text-align: right;")
+    CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "width: 82%;" & vbCrLf & "                                                    text-align: right;")
     __ctrl.Value = ""
     CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("autofill", "off")
     __ctrl.Disabled = True
@@ -321,10 +321,10 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
     Dim __ctrl1 As System.Web.UI.HtmlControls.HtmlInputText
     Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
 
-    __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(ChrW(13) & ChrW(10) & "                                                "))
+    __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                "))
     __ctrl1 = Me.__BuildControl__control97()
     __parser.AddParsedSubObject(__ctrl1)
-    __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(ChrW(13) & ChrW(10) & "                                            "))
+    __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                            "))
 
     Return __ctrl
 
@@ -340,7 +340,7 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
     __ctrl.ID = "Txtlocstock"
     CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("autocomplete", "off")
     CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("class", "")
-    CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "width: 82%;" & ChrW(13) & ChrW(10) & "                                                    text-align: right;")
+    CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "width: 82%;" & vbCrLf & "                                                    text-align: right;")
     __ctrl.Value = ""
     CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("autofill", "off")
     __ctrl.Disabled = True
@@ -362,10 +362,10 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
     Dim __ctrl1 As System.Web.UI.HtmlControls.HtmlInputText
     Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
 
-    __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(ChrW(13) & ChrW(10) & "                                                "))
+    __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                "))
     __ctrl1 = Me.__BuildControl__control99()
     __parser.AddParsedSubObject(__ctrl1)
-    __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(ChrW(13) & ChrW(10) & "                                            "))
+    __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                            "))
 
     Return __ctrl
 
@@ -380,7 +380,7 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
     CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "text")
     __ctrl.ID = "TxtQty"
     CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("class", "Mandatory")
-    CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "width: 87%;" & ChrW(13) & ChrW(10) & "                                                    text-align: right")
+    CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "width: 87%;" & vbCrLf & "                                                    text-align: right")
     __ctrl.Value = ""
     CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("autofill", "off")
     CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("onkeypress", "return validateFloatKeyPress(this,event,document.getElementById('hdnQtyDecimal').value)")
@@ -404,10 +404,10 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
     Dim __ctrl1 As System.Web.UI.HtmlControls.HtmlInputText
     Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
 
-    __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(ChrW(13) & ChrW(10) & "                                                "))
+    __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                "))
     __ctrl1 = Me.__BuildControl__control101()
     __parser.AddParsedSubObject(__ctrl1)
-    __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(ChrW(13) & ChrW(10) & "                                            "))
+    __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                            "))
 
     Return __ctrl
 
@@ -422,7 +422,7 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
     CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "text")
     __ctrl.ID = "TxtFQty"
     CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("class", "Mandatory")
-    CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "width: 87%;" & ChrW(13) & ChrW(10) & "                                                    text-align: right")
+    CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "width: 87%;" & vbCrLf & "                                                    text-align: right")
     __ctrl.Value = ""
     CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("autofill", "off")
 
@@ -443,10 +443,10 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
     Dim __ctrl1 As System.Web.UI.HtmlControls.HtmlInputText
     Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
 
-    __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(ChrW(13) & ChrW(10) & "                                                "))
+    __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                "))
     __ctrl1 = Me.__BuildControl__control103()
     __parser.AddParsedSubObject(__ctrl1)
-    __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(ChrW(13) & ChrW(10) & "                                            "))
+    __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                            "))
 
     Return __ctrl
 
@@ -483,10 +483,10 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
     Dim __ctrl1 As System.Web.UI.HtmlControls.HtmlInputText
     Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
 
-    __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(ChrW(13) & ChrW(10) & "                                                "))
+    __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                "))
     __ctrl1 = Me.__BuildControl__control105()
     __parser.AddParsedSubObject(__ctrl1)
-    __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(ChrW(13) & ChrW(10) & "                                            "))
+    __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                            "))
 
     Return __ctrl
 
@@ -522,10 +522,10 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
     Dim __ctrl1 As System.Web.UI.HtmlControls.HtmlInputText
     Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
 
-    __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(ChrW(13) & ChrW(10) & "                                                "))
+    __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                "))
     __ctrl1 = Me.__BuildControl__control107()
     __parser.AddParsedSubObject(__ctrl1)
-    __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(ChrW(13) & ChrW(10) & "                                            "))
+    __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                            "))
 
     Return __ctrl
 
@@ -561,10 +561,10 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
     Dim __ctrl1 As System.Web.UI.HtmlControls.HtmlInputText
     Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
 
-    __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(ChrW(13) & ChrW(10) & "                                                "))
+    __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                "))
     __ctrl1 = Me.__BuildControl__control109()
     __parser.AddParsedSubObject(__ctrl1)
-    __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(ChrW(13) & ChrW(10) & "                                            "))
+    __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                            "))
 
     Return __ctrl
 
@@ -601,10 +601,10 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
     Dim __ctrl1 As System.Web.UI.HtmlControls.HtmlInputText
     Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
 
-    __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(ChrW(13) & ChrW(10) & "                                                "))
+    __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                "))
     __ctrl1 = Me.__BuildControl__control111()
     __parser.AddParsedSubObject(__ctrl1)
-    __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(ChrW(13) & ChrW(10) & "                                            "))
+    __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                            "))
 
     Return __ctrl
 
@@ -641,10 +641,10 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
     Dim __ctrl1 As System.Web.UI.HtmlControls.HtmlInputText
     Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
 
-    __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(ChrW(13) & ChrW(10) & "                                                "))
+    __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                "))
     __ctrl1 = Me.__BuildControl__control113()
     __parser.AddParsedSubObject(__ctrl1)
-    __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(ChrW(13) & ChrW(10) & "                                            "))
+    __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                            "))
 
     Return __ctrl
 

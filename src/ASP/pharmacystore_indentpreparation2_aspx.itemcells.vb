@@ -62,13 +62,13 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
 
         parser = CType(ctrl, System.Web.UI.IParserAccessor)
 
-        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                "))
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                "))
 
         Dim ctrl1 As System.Web.UI.HtmlControls.HtmlInputText
         ctrl1 = Me.__BuildControl__control45()
         parser.AddParsedSubObject(ctrl1)
 
-        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                            "))
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                            "))
         ctrl.ID = "tdcomb"
         ctrl.Attributes("style") = "text-align: left;"
         AddHandler ctrl.DataBinding, AddressOf Me.__DataBinding__control44
@@ -167,18 +167,18 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
 
         parser = CType(ctrl, System.Web.UI.IParserAccessor)
 
-        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                "))
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                "))
 
         Dim ctrl1 As System.Web.UI.HtmlControls.HtmlInputText
         ctrl1 = Me.__BuildControl__control47()
         parser.AddParsedSubObject(ctrl1)
 
-        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                "))
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                "))
 
         Dim ctrl2 As System.Web.UI.HtmlControls.HtmlInputHidden
         ctrl2 = Me.__BuildControl__control48()
         parser.AddParsedSubObject(ctrl2)
-        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                            "))
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                            "))
         ctrl.ID = "tdsup"
         ctrl.Attributes("style") = "text-align: left;"
         AddHandler ctrl.DataBinding, AddressOf Me.__DataBinding__control46
@@ -248,13 +248,13 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
 
         parser = CType(ctrl, System.Web.UI.IParserAccessor)
 
-        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                "))
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                "))
 
         Dim ctrl1 As System.Web.UI.HtmlControls.HtmlInputText
         ctrl1 = Me.__BuildControl__control50()
         parser.AddParsedSubObject(ctrl1)
 
-        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                            "))
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                            "))
         ctrl.ID = "tdmanuf"
         ctrl.Attributes("style") = "text-align: left;"
         AddHandler ctrl.DataBinding, AddressOf Me.__DataBinding__control49
@@ -354,18 +354,18 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
 
         parser = CType(ctrl, System.Web.UI.IParserAccessor)
 
-        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                "))
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                "))
 
         Dim ctrl1 As System.Web.UI.HtmlControls.HtmlInputText
         ctrl1 = Me.__BuildControl__control52()
         parser.AddParsedSubObject(ctrl1)
 
-        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                "))
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                "))
 
         Dim ctrl2 As System.Web.UI.HtmlControls.HtmlInputHidden
         ctrl2 = Me.__BuildControl__control53()
         parser.AddParsedSubObject(ctrl2)
-        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                            "))
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                            "))
         ctrl.ID = "tddoc"
         ctrl.Attributes("style") = "text-align: left;"
         AddHandler ctrl.DataBinding, AddressOf Me.__DataBinding__control51
@@ -399,7 +399,7 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
         ctrl.ID = "txtstrstockbind"
         ctrl.Attributes("type") = "text"
         ctrl.Attributes("class") = "input_allocate4"
-        ctrl.Attributes("style") = "width: 82%;" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                    text-align: right;"
+        ctrl.Attributes("style") = "width: 82%;" & vbCrLf & "                                                    text-align: right;"
         ctrl.Attributes("autofill") = "off"
         ctrl.Attributes("readonly") = "readonly"
         AddHandler ctrl.DataBinding, AddressOf Me.__DataBinding__control55
@@ -435,13 +435,13 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
 
         parser = CType(ctrl, System.Web.UI.IParserAccessor)
 
-        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                "))
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                "))
 
         Dim ctrl1 As System.Web.UI.HtmlControls.HtmlInputText
         ctrl1 = Me.__BuildControl__control55()
         parser.AddParsedSubObject(ctrl1)
 
-        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                            "))
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                            "))
         ctrl.ID = "tdstorestk"
         ctrl.Attributes("style") = "text-align: right;"
 
@@ -464,7 +464,7 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
         ctrl.ID = "txtlocstockbind"
         ctrl.Attributes("type") = "text"
         ctrl.Attributes("class") = "input_allocate4"
-        ctrl.Attributes("style") = "width: 82%;" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                    text-align: right;"
+        ctrl.Attributes("style") = "width: 82%;" & vbCrLf & "                                                    text-align: right;"
         ctrl.Attributes("autofill") = "off"
         ctrl.Attributes("readonly") = "readonly"
         AddHandler ctrl.DataBinding, AddressOf Me.__DataBinding__control57
@@ -500,13 +500,13 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
 
         parser = CType(ctrl, System.Web.UI.IParserAccessor)
 
-        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                "))
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                "))
 
         Dim ctrl1 As System.Web.UI.HtmlControls.HtmlInputText
         ctrl1 = Me.__BuildControl__control57()
         parser.AddParsedSubObject(ctrl1)
 
-        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                            "))
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                            "))
         ctrl.ID = "tdlocstock"
         ctrl.Attributes("style") = "text-align: right;"
 
@@ -529,7 +529,7 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
         ctrl.ID = "TxtQtybind"
         ctrl.Attributes("type") = "text"
         ctrl.Attributes("autofill") = "false"
-        ctrl.Attributes("style") = "width: 87%;" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                    text-align: right"
+        ctrl.Attributes("style") = "width: 87%;" & vbCrLf & "                                                    text-align: right"
         ctrl.Attributes("onkeypress") = "return numOnly(event);"
         ctrl.MaxLength = 10
         AddHandler ctrl.DataBinding, AddressOf Me.__DataBinding__control59
@@ -565,13 +565,13 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
 
         parser = CType(ctrl, System.Web.UI.IParserAccessor)
 
-        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                "))
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                "))
 
         Dim ctrl1 As System.Web.UI.HtmlControls.HtmlInputText
         ctrl1 = Me.__BuildControl__control59()
         parser.AddParsedSubObject(ctrl1)
 
-        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                            "))
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                            "))
         ctrl.ID = "tdqty"
         ctrl.Attributes("style") = "text-align: right;"
 
@@ -629,13 +629,13 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
 
         parser = CType(ctrl, System.Web.UI.IParserAccessor)
 
-        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                "))
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                "))
 
         Dim ctrl1 As System.Web.UI.HtmlControls.HtmlInputText
         ctrl1 = Me.__BuildControl__control61()
         parser.AddParsedSubObject(ctrl1)
 
-        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                            "))
+        parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                            "))
         ctrl.ID = "tdFree"
         ctrl.Attributes("style") = "text-align: right;"
 

@@ -18,13 +18,13 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
         Me.DivFunctionKeys = __ctrl
         __ctrl.ID = "DivFunctionKeys"
         CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("class", "")
-        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "width: 97.5%; margin-left: 1.2%;" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) &
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "width: 97.5%; margin-left: 1.2%;" & vbCrLf &
                     "                            margin-top: -20px; color: black;")
         Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
         __parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(60451, 779, True))
         partfunctionkeys = Me.__BuildControlSpnPurchaseDays()
         __parser.AddParsedSubObject(partfunctionkeys)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("&nbsp;Days&nbsp;Purchased&nbsp;and&nbsp;Issued&nbsp;Quantity" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                            </div>" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                        "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl("&nbsp;Days&nbsp;Purchased&nbsp;and&nbsp;Issued&nbsp;Quantity" & vbCrLf & "                            </div>" & vbCrLf & "                        "))
         Return __ctrl
     End Function
 
@@ -59,12 +59,12 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
         __ctrl = New System.Web.UI.HtmlControls.HtmlGenericControl("div")
         Me.divItemSearch = __ctrl
         __ctrl.ID = "divItemSearch"
-        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "width: 20%; float: left; white-space: nowrap;" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                color: #000; margin-top: 0; margin-bottom: 1px;")
+        CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "width: 20%; float: left; white-space: nowrap;" & vbCrLf & "                                color: #000; margin-top: 0; margin-bottom: 1px;")
         Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                Focus to an item :" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                Focus to an item :" & vbCrLf & "                                "))
         parttxtItemSearch = Me.__BuildControltxtItemSearch()
         __parser.AddParsedSubObject(parttxtItemSearch)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                            "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                            "))
         Return __ctrl
     End Function
 
@@ -82,7 +82,7 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
         CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "text-align: left;")
         __ctrl.ID = "thitem"
         Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                        Item" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                    "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                        Item" & vbCrLf & "                                                    "))
         Return __ctrl
     End Function
 
@@ -100,7 +100,7 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
         CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "text-align: left;")
         __ctrl.ID = "thcomb"
         Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                        Combination" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                    "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                        Combination" & vbCrLf & "                                                    "))
         Return __ctrl
     End Function
 
@@ -118,7 +118,7 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
         CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "text-align: left;")
         __ctrl.ID = "thsup"
         Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                        Supplier" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                    "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                        Supplier" & vbCrLf & "                                                    "))
         Return __ctrl
     End Function
 
@@ -136,7 +136,7 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
         CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "text-align: left;")
         __ctrl.ID = "thmanuf"
         Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                        Manufacturer" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                    "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                        Manufacturer" & vbCrLf & "                                                    "))
         Return __ctrl
     End Function
 
@@ -154,7 +154,7 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
         CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "text-align: left;")
         __ctrl.ID = "thdoc"
         Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                        Doctor" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                    "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                        Doctor" & vbCrLf & "                                                    "))
         Return __ctrl
     End Function
 
@@ -172,7 +172,7 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
         CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "text-align: right;")
         __ctrl.ID = "thstorestk"
         Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                        Store Stock" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                    "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                        Store Stock" & vbCrLf & "                                                    "))
         Return __ctrl
     End Function
 
@@ -190,7 +190,7 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
         CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "text-align: right;")
         __ctrl.ID = "thlocstock"
         Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                        Location Stock" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                    "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                        Location Stock" & vbCrLf & "                                                    "))
         Return __ctrl
     End Function
 
@@ -208,7 +208,7 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
         CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "text-align: right;")
         __ctrl.ID = "thqty"
         Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                        Quantity" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                    "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                        Quantity" & vbCrLf & "                                                    "))
         Return __ctrl
     End Function
 
@@ -226,7 +226,7 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
         CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "text-align: right;")
         __ctrl.ID = "thFree"
         Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                        Free" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                    "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                        Free" & vbCrLf & "                                                    "))
         Return __ctrl
     End Function
 
@@ -244,7 +244,7 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
         CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "text-align: right;")
         __ctrl.ID = "thRate"
         Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                        Rate" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                    "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                        Rate" & vbCrLf & "                                                    "))
         Return __ctrl
     End Function
 
@@ -262,7 +262,7 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
         CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "text-align: right;")
         __ctrl.ID = "thDiscount"
         Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                        Disc(%)" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                    "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                        Disc(%)" & vbCrLf & "                                                    "))
         Return __ctrl
     End Function
 
@@ -280,7 +280,7 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
         CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "text-align: right;")
         __ctrl.ID = "thValue"
         Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                        Mrp" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                    "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                        Mrp" & vbCrLf & "                                                    "))
         Return __ctrl
     End Function
 
@@ -298,7 +298,7 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
         CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "text-align: right;")
         __ctrl.ID = "thSales"
         Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                        Sales Qty" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                    "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                        Sales Qty" & vbCrLf & "                                                    "))
         Return __ctrl
     End Function
 
@@ -316,7 +316,7 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
         CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "display: none;")
         __ctrl.ID = "thDate"
         Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                        Date" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                    "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                        Date" & vbCrLf & "                                                    "))
         Return __ctrl
     End Function
 
@@ -334,7 +334,7 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
         CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "display: none;")
         __ctrl.ID = "thunit"
         Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                        Unit" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                    "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                        Unit" & vbCrLf & "                                                    "))
         Return __ctrl
     End Function
 
@@ -351,59 +351,59 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
         Dim __ctrl1 As System.Web.UI.HtmlControls.HtmlTableCell
         __ctrl1 = Me.__BuildControl__control19()
         __parser.AddParsedSubObject(__ctrl1)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                    "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    "))
         Dim __ctrl8 As System.Web.UI.HtmlControls.HtmlTableCell
         __ctrl8 = Me.__BuildControl__control20()
         __parser.AddParsedSubObject(__ctrl8)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                    "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    "))
         Dim __ctrl9 As System.Web.UI.HtmlControls.HtmlTableCell
         __ctrl9 = Me.__BuildControl__control21()
         __parser.AddParsedSubObject(__ctrl9)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                    "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    "))
         Dim __ctrl10 As System.Web.UI.HtmlControls.HtmlTableCell
         __ctrl10 = Me.__BuildControl__control22()
         __parser.AddParsedSubObject(__ctrl10)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                    "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    "))
         Dim __ctrl11 As System.Web.UI.HtmlControls.HtmlTableCell
         __ctrl11 = Me.__BuildControl__control23()
         __parser.AddParsedSubObject(__ctrl11)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                    "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    "))
         Dim __ctrl12 As System.Web.UI.HtmlControls.HtmlTableCell
         __ctrl12 = Me.__BuildControl__control24()
         __parser.AddParsedSubObject(__ctrl12)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                    "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    "))
         Dim __ctrl13 As System.Web.UI.HtmlControls.HtmlTableCell
         __ctrl13 = Me.__BuildControl__control25()
         __parser.AddParsedSubObject(__ctrl13)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                    " & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                    "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    " & vbCrLf & "                                                    "))
         Dim __ctrl14 As System.Web.UI.HtmlControls.HtmlTableCell
         __ctrl14 = Me.__BuildControl__control26()
         __parser.AddParsedSubObject(__ctrl14)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                    "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    "))
         Dim __ctrl15 As System.Web.UI.HtmlControls.HtmlTableCell
         __ctrl15 = Me.__BuildControl__control27()
         __parser.AddParsedSubObject(__ctrl15)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                    "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    "))
         Dim __ctrl2 As System.Web.UI.HtmlControls.HtmlTableCell
         __ctrl2 = Me.__BuildControl__control28()
         __parser.AddParsedSubObject(__ctrl2)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                    "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    "))
         Dim __ctrl3 As System.Web.UI.HtmlControls.HtmlTableCell
         __ctrl3 = Me.__BuildControl__control29()
         __parser.AddParsedSubObject(__ctrl3)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                    " & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                    "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    " & vbCrLf & "                                                    "))
         Dim __ctrl4 As System.Web.UI.HtmlControls.HtmlTableCell
         __ctrl4 = Me.__BuildControl__control30()
         __parser.AddParsedSubObject(__ctrl4)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                    "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    "))
         Dim __ctrl5 As System.Web.UI.HtmlControls.HtmlTableCell
         __ctrl5 = Me.__BuildControl__control31()
         __parser.AddParsedSubObject(__ctrl5)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                    "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    "))
         Dim __ctrl6 As System.Web.UI.HtmlControls.HtmlTableCell
         __ctrl6 = Me.__BuildControl__control32()
         __parser.AddParsedSubObject(__ctrl6)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                    "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    "))
         Dim __ctrl7 As System.Web.UI.HtmlControls.HtmlTableCell
         __ctrl7 = Me.__BuildControl__control33()
         __parser.AddParsedSubObject(__ctrl7)
@@ -421,8 +421,8 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
         Dim __ctrl As System.Web.UI.DataBoundLiteralControl
         __ctrl = New System.Web.UI.DataBoundLiteralControl(2, 1)
         __ctrl.TemplateControl = Me
-        __ctrl.SetStaticString(0, Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                        <tr data-slno='")
-        __ctrl.SetStaticString(1, "' bgcolor=""#f0efef"" id=""lstrow"">" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                            <td style=""text-align: right; width: 2%;"" id=""tdslno"">" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                ")
+        __ctrl.SetStaticString(0, vbCrLf & "                                        <tr data-slno='")
+        __ctrl.SetStaticString(1, "' bgcolor=""#f0efef"" id=""lstrow"">" & vbCrLf & "                                            <td style=""text-align: right; width: 2%;"" id=""tdslno"">" & vbCrLf & "                                                ")
         AddHandler __ctrl.DataBinding, AddressOf Me.__DataBinding__control35
         Return __ctrl
     End Function
@@ -674,27 +674,27 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
         CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "text-align: left;")
         __ctrl.ID = "tditem"
         Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                "))
         Dim __ctrl1 As System.Web.UI.HtmlControls.HtmlInputText
         __ctrl1 = Me.__BuildControl__control39()
         __parser.AddParsedSubObject(__ctrl1)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                "))
         Dim __ctrl2 As System.Web.UI.HtmlControls.HtmlInputHidden
         __ctrl2 = Me.__BuildControl__control40()
         __parser.AddParsedSubObject(__ctrl2)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                "))
         Dim __ctrl3 As System.Web.UI.HtmlControls.HtmlInputHidden
         __ctrl3 = Me.__BuildControl__control41()
         __parser.AddParsedSubObject(__ctrl3)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                "))
         Dim __ctrl4 As System.Web.UI.HtmlControls.HtmlInputHidden
         __ctrl4 = Me.__BuildControl__control42()
         __parser.AddParsedSubObject(__ctrl4)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                "))
         Dim __ctrl5 As System.Web.UI.HtmlControls.HtmlInputHidden
         __ctrl5 = Me.__BuildControl__control43()
         __parser.AddParsedSubObject(__ctrl5)
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                            "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                            "))
         AddHandler __ctrl.DataBinding, AddressOf Me.__DataBinding__control38
         Return __ctrl
     End Function
