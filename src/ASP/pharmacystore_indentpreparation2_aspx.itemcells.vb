@@ -1,8 +1,6 @@
 Option Explicit On
 
 Imports System.Web
-Imports System.Web.Services
-Imports System.Web.Services.Protocols
 Imports System.Web.UI
 Imports System.Web.UI.WebControls
 
