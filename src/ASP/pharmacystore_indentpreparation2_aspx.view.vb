@@ -17,15 +17,7 @@ Partial Public Class pharmacystore_indentpreparation2_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control133() As HtmlInputText
-        Dim ctrl As New HtmlInputText()
-        ctrl.TemplateControl = Me
-        CType(ctrl, IAttributeAccessor).SetAttribute("type", "text")
-        ctrl.ID = "txtRemark"
-        CType(ctrl, IAttributeAccessor).SetAttribute("class", "input_allocate4")
-        CType(ctrl, IAttributeAccessor).SetAttribute("style", "width: 90%;")
-        CType(ctrl, IAttributeAccessor).SetAttribute("readonly", "readonly")
-        AddHandler ctrl.DataBinding, AddressOf __DataBinding__control133
-        Return ctrl
+        Return __BuildListText("txtRemark", AddressOf __DataBinding__control133)
     End Function
 
     Public Sub __DataBinding__control133(ByVal sender As Object, ByVal e As EventArgs)
